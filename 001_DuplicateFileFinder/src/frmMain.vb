@@ -339,7 +339,7 @@ Public Class frmMain
     Private Sub lstDuplicates_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstDuplicates.DoubleClick
         If Me.lstDuplicates.SelectedItem IsNot Nothing Then
             Try
-                Process.Start("""" & Me.lstDuplicates.Items.Item(Me.lstDuplicates.SelectedIndex).ToString & """")
+                Opener.Open("""" & Me.lstDuplicates.Items.Item(Me.lstDuplicates.SelectedIndex).ToString & """")
             Catch err As UnauthorizedAccessException
                 MsgBox("You do not have sufficient privalages to access the specified file.", MsgBoxStyle.Critical, "Error...")
             Catch err2 As FileNotFoundException

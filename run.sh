@@ -1,0 +1,37 @@
+#!/usr/bin/env bash
+# Builds every part and runs the tests or a program under Mono.
+#   ./run.sh test                  install what is missing, build, run all tests under Xvfb
+#   ./run.sh DuplicateFileFinder   start a program (on $DISPLAY, or inside xvfb-run without one)
+#   ./run.sh SpaceChecker
+set -euo pipefail
+cd "$(dirname "$0")"
+
+if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null; then
+    sudo=""; [ "$(id -u)" = 0 ] || sudo=sudo
+    $sudo apt-get update -qq
+    DEBIAN_FRONTEND=noninteractive $sudo apt-get install -y -qq \
+        mono-devel libmono-system-windows-forms4.0-cil libgdiplus xvfb >/dev/null
+fi
+dotnet build Programs.slnx -nologo -v q -clp:ErrorsOnly
+export PATH="$PWD/stubs/bin:$PATH"
+
+display() { if [ -n "${DISPLAY:-}" ]; then "$@"; else xvfb-run -a -s "-screen 0 1280x1024x24" "$@"; fi; }
+
+case "${1:-}" in
+test)
+    runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe)
+    report=$(mktemp)
+    status=0
+    display mono "$runner" bin/Tests.dll -parallel none -noshadow -xml "$report" || status=$?
+    python3 - "$report" <<'PY'
+import sys, xml.etree.ElementTree as ET
+tests = ET.parse(sys.argv[1]).getroot().iter('test')
+results = [t.get('result') for t in tests]
+print(f"{results.count('Pass')} passed, {results.count('Fail')} failed, {results.count('Skip')} skipped")
+PY
+    exit $status ;;
+DuplicateFileFinder|SpaceChecker)
+    display mono "bin/$1.exe" ;;
+*)
+    sed -n 2,5p "$0"; exit 2 ;;
+esac
