@@ -6,7 +6,7 @@ namespace AxeldaVik {
     [System.ComponentModel.DefaultEventAttribute("ButtonDropDown")]
     [System.Windows.Forms.AxHost.ClsidAttribute("{c4c84104-78b5-4082-9239-2dad6a374111}")]
     [System.ComponentModel.DesignTimeVisibleAttribute(true)]
-    public class AxvbalCommandBar : System.Windows.Forms.AxHost {
+    public partial class AxvbalCommandBar : System.Windows.Forms.AxHost {
         /// <summary>
         /// Stays null if the control is not created or the cast in AttachInterfaces fails, and
         /// every member checks for that before forwarding.
@@ -250,7 +250,7 @@ namespace AxeldaVik {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Toolbar", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            return this.ocx.Toolbar;
+            return this.ocx.get_Toolbar();
         }
 
         public virtual void let_Font(ref stdole.IFont param0) {
@@ -268,7 +268,7 @@ namespace AxeldaVik {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Ctlget_Font", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            return System.Windows.Forms.AxHost.GetFontFromIFont(this.ocx.Font);
+            return System.Windows.Forms.AxHost.GetFontFromIFont(this.ocx.get_Font());
         }
 
         public virtual void ShowChevronMenu(int x, int y) {
@@ -332,7 +332,7 @@ namespace AxeldaVik {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Ctlget_BackgroundImage", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            return System.Windows.Forms.AxHost.GetPictureFromIPicture(this.ocx.BackgroundImage);
+            return System.Windows.Forms.AxHost.GetPictureFromIPicture(this.ocx.get_BackgroundImage());
         }
 
         public virtual void set_UseStyleColor(eldaVik.ECustomColors eColor, bool param0) {

@@ -86,6 +86,66 @@ namespace eldaVik
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern int WindowProc([In] int hwnd, [In] int iMsg, [In] int wParam, [In] int lParam);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName]
+        public virtual extern void _VtblGap7_485();
+        [DispId(0x683f07e6)]
+        public virtual extern bool MainMenu { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07e6)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07e6)] set; }
+        [DispId(0x683f07e5)]
+        public virtual extern ECommandBarButtonTextPosition ButtonTextPosition { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07e5)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07e5)] set; }
+        [DispId(0x683f07e2)]
+        public virtual extern int hWnd { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07e2)] get; }
+        [DispId(0x683f07e1)]
+        public virtual extern ECommandBarOrientation Orientation { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07e1)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07e1)] set; }
+        [DispId(0x683f07de)]
+        public virtual extern bool Redraw { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07de)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07de)] set; }
+        [DispId(0x683f07dc)]
+        public virtual extern bool Enabled { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07dc)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07dc)] set; }
+        [DispId(0x683f07db)]
+        public virtual extern bool HideInfrequentlyUsed { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07db)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07db)] set; }
+        [DispId(0x683f07da)]
+        public virtual extern EToolBarStyle Style { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07da)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07da)] set; }
+        [DispId(0x683f07d9)]
+        public virtual extern int IdealSize { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07d9)] get; }
+        [DispId(0x683f07d7)]
+        public virtual extern cCommandBars CommandBars { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07d7)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(0x683f07d6)]
+        public virtual extern cButtons Buttons { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x683f07d6)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x683f07ea)]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint get_CustomColor([In] ECustomColors eColor);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x683f07ea)]
+        public virtual extern void set_CustomColor([In] ECustomColors eColor, [In, ComAliasName("stdole.OLE_COLOR")] uint p1);
+        /// <summary>
+        /// The add_ and remove_ pairs of __dalvinexCommandBar_Event, served by its event provider.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_ButtonDropDown([In] __dalvinexCommandBar_ButtonDropDownEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_ButtonDropDown([In] __dalvinexCommandBar_ButtonDropDownEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_ButtonClick([In] __dalvinexCommandBar_ButtonClickEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_ButtonClick([In] __dalvinexCommandBar_ButtonClickEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_BeforeShowMenu([In] __dalvinexCommandBar_BeforeShowMenuEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_BeforeShowMenu([In] __dalvinexCommandBar_BeforeShowMenuEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_AfterShowMenu([In] __dalvinexCommandBar_AfterShowMenuEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_AfterShowMenu([In] __dalvinexCommandBar_AfterShowMenuEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_RequestNewInstance([In] __dalvinexCommandBar_RequestNewInstanceEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_RequestNewInstance([In] __dalvinexCommandBar_RequestNewInstanceEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_Resize([In] __dalvinexCommandBar_ResizeEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_Resize([In] __dalvinexCommandBar_ResizeEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_RightClick([In] __dalvinexCommandBar_RightClickEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_RightClick([In] __dalvinexCommandBar_RightClickEventHandler handler);
     }
 
 }

@@ -81,5 +81,36 @@ namespace eldaVik
         void let_Toolbar([In, Out, MarshalAs(UnmanagedType.Interface)] ref cCommandBar p0);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030018), SpecialName]
         void set_Toolbar([In, Out, MarshalAs(UnmanagedType.Interface)] ref cCommandBar p0);
+        [DispId(0x68030026)]
+        bool MainMenu { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030026)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030026)] set; }
+        [DispId(0x68030025)]
+        ECommandBarButtonTextPosition ButtonTextPosition { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030025)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030025)] set; }
+        [DispId(0x68030022)]
+        int hWnd { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030022)] get; }
+        [DispId(0x68030021)]
+        ECommandBarOrientation Orientation { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030021)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030021)] set; }
+        [DispId(0x6803001E)]
+        bool Redraw { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6803001E)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6803001E)] set; }
+        [DispId(0x6803001C)]
+        bool Enabled { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6803001C)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6803001C)] set; }
+        [DispId(0x6803001B)]
+        bool HideInfrequentlyUsed { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6803001B)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6803001B)] set; }
+        [DispId(0x6803001A)]
+        EToolBarStyle Style { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6803001A)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6803001A)] set; }
+        [DispId(0x68030019)]
+        int IdealSize { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030019)] get; }
+        [DispId(0x68030017)]
+        cCommandBars CommandBars { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030017)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(0x68030016)]
+        cButtons Buttons { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x68030016)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        /// <summary>
+        /// Getter and setter share one dispatch id, as an indexed property keyed by eColor; the
+        /// colour is an OLE_COLOR.
+        /// </summary>
+        [DispId(0x6803002A), MethodImpl(MethodImplOptions.InternalCall), SpecialName]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        uint get_CustomColor([In] ECustomColors eColor);
+        [DispId(0x6803002A), MethodImpl(MethodImplOptions.InternalCall), SpecialName]
+        void set_CustomColor([In] ECustomColors eColor, [In, ComAliasName("stdole.OLE_COLOR")] uint p1);
     }
 }

@@ -697,5 +697,7 @@ namespace eldaVik
 		void let_PanelControl([In, Out, MarshalAs(UnmanagedType.IDispatch)] ref object p0);
 		[DispId(0x68030000), SpecialName, MethodImpl(MethodImplOptions.InternalCall)]
 		void set_PanelControl([In, Out, MarshalAs(UnmanagedType.IDispatch)] ref object p0);
+		[DispId(0x68030004)]
+		string Key { [DispId(0x68030004), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; }
 	}
 }

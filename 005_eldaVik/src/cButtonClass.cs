@@ -32,5 +32,7 @@ namespace eldaVik
         public virtual extern void let_PanelControl([In, Out, MarshalAs(UnmanagedType.IDispatch)] ref object p0);
         [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030000)]
         public virtual extern void set_PanelControl([In, Out, MarshalAs(UnmanagedType.IDispatch)] ref object p0);
+        [DispId(0x68030004)]
+        public virtual extern string Key { [DispId(0x68030004), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; }
     }
 }

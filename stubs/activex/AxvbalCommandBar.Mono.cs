@@ -1,0 +1,24 @@
+// Stand-in for the ActiveX hosting of the command bar under Mono: off Windows the control gets a
+// plain window of its own, the command-bar stand-in as its ocx, and the control's own event
+// multicaster handed to the stand-in in place of a ConnectionPointCookie (whose finalizer throws
+// under Mono). On Windows AxHost's own path stays.
+namespace AxeldaVik
+{
+    public partial class AxvbalCommandBar
+    {
+        protected override void CreateHandle()
+        {
+            if (!ActiveXStandIns.OwnWindow.OffWindows)
+            {
+                base.CreateHandle();
+                return;
+            }
+            ActiveXStandIns.OwnWindow.Create(this);
+            if (this.ocx == null)
+            {
+                this.eventMulticaster = new AxvbalCommandBarEventMulticaster(this);
+                this.ocx = new ActiveXStandIns.CommandBarStandIn(this, this.eventMulticaster);
+            }
+        }
+    }
+}
