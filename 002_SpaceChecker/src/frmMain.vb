@@ -373,6 +373,64 @@ Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Scans directory on a new searchThread, from empty views and counters; a scan still running
+    ''' is stopped first. The drive's row is read before, since the percentages are shares of its
+    ''' used space.
+    ''' </summary>
+    Private Sub BeginScan()
+        If searchThread.IsAlive Then
+            searchThread.Abort()
+            searchThread.Join()
+        End If
+        clearItems()
+        dtDir.Rows.Clear()
+        sizeofFolder = 0
+        foldersScanned = 0
+        GetDrive(New DirectoryInfo(directory).Root.ToString)
+        searchThread = New System.Threading.Thread(AddressOf threadProcedure)
+        searchThread.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Runs on searchThread. Adds to dtDir a row per subfolder of directory with its size and its
+    ''' share of the drive's used space, a row for the files lying in directory itself and a
+    ''' "Total" row, which the pie chart leaves out. The bar chart follows the rows as they come.
+    ''' </summary>
+    Private Sub threadProcedure()
+        Dim folderSize As Long
+        Dim filesSize As Long
+
+        staProgress.Panels(0).Text = "Scanning: " & directory
+        directories = New String() {}
+        files = New String() {}
+        Try
+            directories = System.IO.Directory.GetDirectories(directory)
+            files = System.IO.Directory.GetFiles(directory)
+        Catch unAuth As System.UnauthorizedAccessException
+        Catch dnf As System.IO.DirectoryNotFoundException
+        End Try
+
+        For Each folder As String In directories
+            foldersScanned += 1
+            staProgress.Panels(1).Text = "Folders scanned: " & foldersScanned
+            folderSize = recurseSubDirectories(New DirectoryInfo(folder))
+            dtDir.AddDirectoryRow(0, folder, convertNum(folderSize), folderSize, Format(calculatePercentage(folderSize), "0.00") & "%")
+        Next
+
+        For Each file As String In files
+            Try
+                filesSize += New FileInfo(file).Length
+            Catch ex As System.IO.IOException
+            End Try
+        Next
+        sizeofFolder += filesSize
+        dtDir.AddDirectoryRow(1, "Files in " & directory, convertNum(filesSize), filesSize, Format(calculatePercentage(filesSize), "0.00") & "%")
+        dtDir.AddDirectoryRow(2, "Total", convertNum(sizeofFolder), sizeofFolder, Format(calculatePercentage(sizeofFolder), "0.00") & "%")
+
+        staProgress.Panels(0).Text = "Ready..."
+    End Sub
+
     Private Sub btnScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScan.Click
 
         directory = cboPath.Text
@@ -471,7 +529,7 @@ Public Class frmMain
         Dim curDir As System.IO.DirectoryInfo
         Dim newNode As System.Windows.Forms.TreeNode
         curNode = e.Node
-        curDir = New System.IO.DirectoryInfo(curNode.FullPath)
+        curDir = New System.IO.DirectoryInfo(NodePath(curNode))
         Try
             With curDir
                 Dim childDir As System.IO.DirectoryInfo
@@ -508,6 +566,18 @@ Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' The folder a node stands for: the texts from its drive down, joined as a path. FullPath puts
+    ''' a separator after a drive text that ends in one ("/" and "usr" give "/\usr"), which only
+    ''' Windows reads.
+    ''' </summary>
+    Private Function NodePath(ByVal node As TreeNode) As String
+        If node.Parent Is Nothing Then
+            Return node.Text
+        End If
+        Return Path.Combine(NodePath(node.Parent), node.Text)
+    End Function
+
 #End Region
 
 #Region "Form Events"
@@ -523,11 +593,11 @@ Public Class frmMain
     Private Sub tvwFolders_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvwFolders.DoubleClick
         'Grab the selected node and get the FullPath that will give us a valid directory.
 
-        directory = tvwFolders.SelectedNode.FullPath
+        directory = NodePath(tvwFolders.SelectedNode)
 
         'Resolve the root for the given directory passed through.
         Dim dirInfo As System.IO.DirectoryInfo
-        dirInfo = New System.IO.DirectoryInfo(tvwFolders.SelectedNode.FullPath)
+        dirInfo = New System.IO.DirectoryInfo(NodePath(tvwFolders.SelectedNode))
 
         ' The drive row for this folder's root is filled in before the scan starts.
         GetDrive(dirInfo.Root.ToString)
@@ -540,6 +610,18 @@ Public Class frmMain
 #End Region
 
 #Region "Button Up/Down..."
+
+    ''' <summary>
+    ''' Fills the command bar with the buttons that cmdBar_ButtonClick handles.
+    ''' </summary>
+    Private Sub loadToolbarButtons()
+        cmdBar.Buttons.Add("btn1", "Scan")
+        cmdBar.Buttons.Add("btn2", "", EButtonStyle.eSeparator)
+        cmdBar.Buttons.Add("btn3", "About")
+        cmdBar.Buttons.Add("btn4", "Help")
+        cmdBar.Buttons.Add("btn5", "Show steps")
+        cmdBar.Buttons.Add("btn6", "Duplicate File Finder")
+    End Sub
 
     Private Sub cmdBar_ButtonClick(ByVal sender As Object, ByVal e As AxeldaVik.__dalvinexCommandBar_ButtonClickEvent) Handles cmdBar.ButtonClick
         Select Case CType(e.btn, eldaVik._cButton).Key

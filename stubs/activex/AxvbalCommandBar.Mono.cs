@@ -20,5 +20,18 @@ namespace AxeldaVik
                 this.ocx = new ActiveXStandIns.CommandBarStandIn(this, this.eventMulticaster);
             }
         }
+
+        /// <summary>
+        /// AxHost's WndProc passes every message to DefWndProc, so off Windows the bounds would
+        /// never follow the window's moves; they are taken as they are set.
+        /// </summary>
+        protected override void SetBoundsCore(int x, int y, int width, int height, System.Windows.Forms.BoundsSpecified specified)
+        {
+            base.SetBoundsCore(x, y, width, height, specified);
+            if (ActiveXStandIns.OwnWindow.OffWindows)
+            {
+                UpdateBounds(x, y, width, height);
+            }
+        }
     }
 }

@@ -28,12 +28,14 @@ namespace ActiveXStandIns
             setVisibleCore(control, false);
         }
 
+
         /// <summary>A call of Control's own method, not the override, which C# cannot write.</summary>
         private static Delegate ControlMethod(string name, Type delegateType)
         {
             MethodInfo target = typeof(Control).GetMethod(name, BindingFlags.Instance | BindingFlags.NonPublic);
-            Type[] parameters = Array.ConvertAll(delegateType.GetMethod("Invoke").GetParameters(), p => p.ParameterType);
-            DynamicMethod method = new DynamicMethod(name, null, parameters, typeof(Control), true);
+            MethodInfo invoke = delegateType.GetMethod("Invoke");
+            Type[] parameters = Array.ConvertAll(invoke.GetParameters(), p => p.ParameterType);
+            DynamicMethod method = new DynamicMethod(name, invoke.ReturnType, parameters, typeof(Control), true);
             ILGenerator il = method.GetILGenerator();
             for (short i = 0; i < parameters.Length; i++)
             {
