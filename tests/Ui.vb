@@ -17,27 +17,30 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Watches for the next modal window titled title and presses its button; the returned list
-    ''' gets the title once it was answered.
+    ''' Watches for the next window titled title and, once it shows, hands it to act; the returned
+    ''' list gets the title once that happened.
     ''' </summary>
-    Public Function Answer(ByVal title As String, ByVal button As String) As List(Of String)
-        Dim answered As New List(Of String)
+    Public Function OnDialog(ByVal title As String, ByVal act As Action(Of Form)) As List(Of String)
+        Dim seen As New List(Of String)
         Dim watch As New Timer With {.Interval = 100}
         AddHandler watch.Tick,
             Sub()
                 For Each dialog As Form In Application.OpenForms
                     If dialog.Text = title AndAlso dialog.Visible Then
-                        Dim target As Button = FindButton(dialog, button)
-                        If target Is Nothing Then Continue For
                         watch.Stop()
-                        answered.Add(title)
-                        target.PerformClick()
+                        seen.Add(title)
+                        act(dialog)
                         Exit For
                     End If
                 Next
             End Sub
         watch.Start()
-        Return answered
+        Return seen
+    End Function
+
+    ''' <summary>Presses the button captioned button on the next window titled title.</summary>
+    Public Function Answer(ByVal title As String, ByVal button As String) As List(Of String)
+        Return OnDialog(title, Sub(dialog) FindButton(dialog, button).PerformClick())
     End Function
 
     Private Function FindButton(ByVal parent As Control, ByVal text As String) As Button
@@ -51,8 +54,12 @@ Module Ui
 
     ''' <summary>Raises a control's own event as the toolkit does, through its On... method.</summary>
     Public Sub Raise(ByVal target As Control, ByVal onEvent As String, ByVal e As EventArgs)
-        Dim method As MethodInfo = GetType(Control).GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic)
-        method.Invoke(target, New Object() {e})
+        target.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
     End Sub
+
+    ''' <summary>A private field of the form, which no control shows.</summary>
+    Public Function Field(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(target)
+    End Function
 
 End Module

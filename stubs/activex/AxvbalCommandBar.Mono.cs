@@ -14,6 +14,8 @@ namespace AxeldaVik
                 return;
             }
             ActiveXStandIns.OwnWindow.Create(this);
+            // Never focused, so that no key reaches AxHost's PreProcessMessage, which throws.
+            SetStyle(System.Windows.Forms.ControlStyles.Selectable, false);
             if (this.ocx == null)
             {
                 this.eventMulticaster = new AxvbalCommandBarEventMulticaster(this);
@@ -32,6 +34,15 @@ namespace AxeldaVik
             {
                 UpdateBounds(x, y, width, height);
             }
+        }
+
+        /// <summary>
+        /// Off Windows the control has no mnemonics: Control's answer, where AxHost's throws (a
+        /// form asks every control on Alt and a letter).
+        /// </summary>
+        protected override bool ProcessMnemonic(char charCode)
+        {
+            return !ActiveXStandIns.OwnWindow.OffWindows && base.ProcessMnemonic(charCode);
         }
     }
 }

@@ -11,6 +11,7 @@ namespace AxdraleLin
             {
                 ActiveXStandIns.OwnWindow.Create(this);
                 ActiveXStandIns.OwnWindow.Hide(this);
+                SetStyle(System.Windows.Forms.ControlStyles.Selectable, false);
             }
             else
             {
@@ -29,6 +30,15 @@ namespace AxdraleLin
             {
                 UpdateBounds(x, y, width, height);
             }
+        }
+
+        /// <summary>
+        /// Off Windows the control has no mnemonics: Control's answer, where AxHost's throws (a
+        /// form asks every control on Alt and a letter).
+        /// </summary>
+        protected override bool ProcessMnemonic(char charCode)
+        {
+            return !ActiveXStandIns.OwnWindow.OffWindows && base.ProcessMnemonic(charCode);
         }
     }
 }
