@@ -2,8 +2,8 @@ Imports DuplicateFileFinder
 
 ''' <summary>
 ''' Duplicate File Finder's jobs, driven through its main form on a tree holding three copies of
-''' one text file (start folder, a subfolder and a subfolder below it), a unique text file and a
-''' pair of equal data files.
+''' one text file (start folder, a subfolder and a subfolder below it), a unique text file, a
+''' pair of equal data files and a link from the deepest folder back to the start.
 ''' </summary>
 Public Class DuplicateFileFinderTests
     Implements IDisposable
@@ -20,6 +20,7 @@ Public Class DuplicateFileFinderTests
         File.WriteAllText(Path.Combine(root, "a", "unique.txt"), "only once")
         File.WriteAllText(Path.Combine(root, "c", "first.dat"), "pair")
         File.WriteAllText(Path.Combine(root, "a", "b", "second.dat"), "pair")
+        Link(root, Path.Combine(root, "a", "b", "back"))
         form.Show()
         WaitFor(Function() form.Visible)
     End Sub

@@ -3,7 +3,8 @@ Imports SpaceChecker
 ''' <summary>
 ''' Space Checker's main window, started as the program starts it (the Register reminder and the
 ''' splash answered as a user would), on a folder holding a 3 MB subfolder (2 MB and a 1 MB
-''' subfolder of its own), a 1 MB subfolder, a 100 KB one and 0.5 MB of files of its own.
+''' subfolder of its own, which links back to the top), a 1 MB subfolder, a 100 KB one and 0.5 MB
+''' of files of its own.
 ''' </summary>
 Public Class SpaceCheckerTests
     Implements IDisposable
@@ -18,6 +19,7 @@ Public Class SpaceCheckerTests
         MakeFile(Path.Combine(root, "small", "c.bin"), 1048576)
         MakeFile(Path.Combine(root, "tiny", "d.bin"), 102400)
         MakeFile(Path.Combine(root, "own.bin"), 524288)
+        Link(root, Path.Combine(root, "big", "inner", "back"))
         reminder = Answer("Register Space Checker 5...", "No")
         splash = CloseSplash()
         form.Show()

@@ -57,6 +57,11 @@ Module Ui
         target.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
     End Sub
 
+    ''' <summary>Makes a symbolic link name that leads to target.</summary>
+    Public Sub Link(ByVal target As String, ByVal name As String)
+        Process.Start("ln", "-s """ & target & """ """ & name & """").WaitForExit()
+    End Sub
+
     ''' <summary>A private field of the form, which no control shows.</summary>
     Public Function Field(ByVal target As Object, ByVal name As String) As Object
         Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(target)

@@ -38,13 +38,13 @@ Public Class frmMain
 
     ''' <summary>
     ''' Runs on searchThread. Hashes the starting directory's own files, recurses into
-    ''' subdirectories, then fills lstResults with one entry per duplicate group.
+    ''' subdirectories, then has showResults fill lstResults with one entry per duplicate group.
+    ''' The controls are changed on the form's own thread (Invoke): Mono's fail when another
+    ''' thread changes them.
     ''' </summary>
     Private Sub threadProcedure()
-        Dim i As Integer
-
-        Me.lblInfo.Text = "Scanning: " + directory
-        Me.staProgress.Text = "Scanning: " & Me.directory & "..."
+        Me.Invoke(New MethodInvoker(Sub() Me.lblInfo.Text = "Scanning: " + directory))
+        Me.Invoke(New MethodInvoker(Sub() Me.staProgress.Text = "Scanning: " & Me.directory & "..."))
 
         files = New String() {}
         Try
@@ -63,6 +63,12 @@ Public Class frmMain
         Next
 
         recurseDirectories(Me.directory)
+
+        Me.Invoke(New MethodInvoker(AddressOf showResults))
+    End Sub
+
+    Private Sub showResults()
+        Dim i As Integer
 
         Me.lstResults.Items.Clear()
         flHashTable.ExterminateNonDuplicates()
@@ -135,7 +141,10 @@ Public Class frmMain
 
         'Recursive call for each subdirectory.
         For Each i In directories
-            Me.staProgress.Text = "Scanning: " & i & "..."
+            ' A folder that links elsewhere (a reparse point; under Linux a symbolic link, which
+            ' may lead back up the tree) is passed over: its files would show as their own copies.
+            If (File.GetAttributes(i) And FileAttributes.ReparsePoint) <> 0 Then Continue For
+            Me.Invoke(New MethodInvoker(Sub() Me.staProgress.Text = "Scanning: " & i & "..."))
 
             ' Reset first so a failed GetFiles leaves an empty list instead of the previous
             ' directory's files being hashed again.
@@ -350,7 +359,7 @@ Public Class frmMain
 
     Public Sub createHash(ByVal file As String)
         Dim value As String
-        Me.staProgress.Text = "Scanning: " & file
+        Me.Invoke(New MethodInvoker(Sub() Me.staProgress.Text = "Scanning: " & file))
 
         'Custom generating a hash table passed in the file to open and create some hash values
         Dim toOpen As New FileStream(file, FileMode.Open, FileAccess.Read)
@@ -400,6 +409,8 @@ Public Class frmMain
             searchThread.Abort()
             ' Join waits until the aborted thread has ended before the status is reset.
             searchThread.Join()
+            ' An update the scan had asked for runs now, before the status is reset.
+            Application.DoEvents()
         End If
 
         Me.staProgress.Text = "Ready..."

@@ -108,17 +108,19 @@ Public Class frmMain
                     fi = CType(fsi, FileInfo)
                     sizeOfDirectory += fi.Length
                     sizeofFolder += fi.Length
-                Else
+                ElseIf (fsi.Attributes And FileAttributes.ReparsePoint) = 0 Then
+                    ' A folder that links elsewhere (a reparse point; under Linux a symbolic link,
+                    ' which may lead back up the tree) is not entered: its space counts where it lies.
 
                     foldersScanned += 1
 
                     ' Panel 1 is the folder-count panel and panel 0 the status text, both added in
                     ' frmMain_Load. They must exist before a scan runs.
-                    staProgress.Panels(1).Text = "Folders scanned: " & foldersScanned
+                    Invoke(New MethodInvoker(Sub() staProgress.Panels(1).Text = "Folders scanned: " & foldersScanned))
                     Dim childDi As DirectoryInfo
                     childDi = CType(fsi, DirectoryInfo)
 
-                    staProgress.Panels(0).Text = "Scanning: " & childDi.FullName
+                    Invoke(New MethodInvoker(Sub() staProgress.Panels(0).Text = "Scanning: " & childDi.FullName))
                     sizeOfDirectory += recurseSubDirectories(childDi)
 
                 End If
@@ -382,6 +384,8 @@ Public Class frmMain
         If searchThread.IsAlive Then
             searchThread.Abort()
             searchThread.Join()
+            ' An update the stopped scan had asked for runs now, before the views are emptied.
+            Application.DoEvents()
         End If
         clearItems()
         dtDir.Rows.Clear()
@@ -395,13 +399,14 @@ Public Class frmMain
     ''' <summary>
     ''' Runs on searchThread. Adds to dtDir a row per subfolder of directory with its size and its
     ''' share of the drive's used space, a row for the files lying in directory itself and a
-    ''' "Total" row, which the pie chart leaves out. The bar chart follows the rows as they come.
+    ''' "Total" row, which the pie chart leaves out. The rows and the status are changed on the
+    ''' form's own thread (Invoke): Mono's controls fail when another thread changes them, and the
+    ''' views follow the rows as they come.
     ''' </summary>
     Private Sub threadProcedure()
-        Dim folderSize As Long
         Dim filesSize As Long
 
-        staProgress.Panels(0).Text = "Scanning: " & directory
+        Invoke(New MethodInvoker(Sub() staProgress.Panels(0).Text = "Scanning: " & directory))
         directories = New String() {}
         files = New String() {}
         Try
@@ -413,9 +418,8 @@ Public Class frmMain
 
         For Each folder As String In directories
             foldersScanned += 1
-            staProgress.Panels(1).Text = "Folders scanned: " & foldersScanned
-            folderSize = recurseSubDirectories(New DirectoryInfo(folder))
-            dtDir.AddDirectoryRow(0, folder, convertNum(folderSize), folderSize, Format(calculatePercentage(folderSize), "0.00") & "%")
+            Invoke(New MethodInvoker(Sub() staProgress.Panels(1).Text = "Folders scanned: " & foldersScanned))
+            Invoke(New Action(Of Integer, String, Long)(AddressOf addDirectoryRow), 0, folder, recurseSubDirectories(New DirectoryInfo(folder)))
         Next
 
         For Each file As String In files
@@ -425,10 +429,14 @@ Public Class frmMain
             End Try
         Next
         sizeofFolder += filesSize
-        dtDir.AddDirectoryRow(1, "Files in " & directory, convertNum(filesSize), filesSize, Format(calculatePercentage(filesSize), "0.00") & "%")
-        dtDir.AddDirectoryRow(2, "Total", convertNum(sizeofFolder), sizeofFolder, Format(calculatePercentage(sizeofFolder), "0.00") & "%")
+        Invoke(New Action(Of Integer, String, Long)(AddressOf addDirectoryRow), 1, "Files in " & directory, filesSize)
+        Invoke(New Action(Of Integer, String, Long)(AddressOf addDirectoryRow), 2, "Total", sizeofFolder)
 
-        staProgress.Panels(0).Text = "Ready..."
+        Invoke(New MethodInvoker(Sub() staProgress.Panels(0).Text = "Ready..."))
+    End Sub
+
+    Private Sub addDirectoryRow(ByVal icon As Integer, ByVal location As String, ByVal bytes As Long)
+        dtDir.AddDirectoryRow(icon, location, convertNum(bytes), bytes, Format(calculatePercentage(bytes), "0.00") & "%")
     End Sub
 
     Private Sub btnScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScan.Click
