@@ -22,7 +22,8 @@ test)
     runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe)
     report=$(mktemp)
     status=0
-    display mono "$runner" bin/Tests.dll -parallel none -noshadow -xml "$report" || status=$?
+    # A home of their own: the tests begin with no saved settings (unregistered, no ShowSteps).
+    (cd bin && HOME=$(mktemp -d) display mono "$runner" Tests.dll -parallel none -noshadow -xml "$report") || status=$?
     python3 - "$report" <<'PY'
 import sys, xml.etree.ElementTree as ET
 tests = ET.parse(sys.argv[1]).getroot().iter('test')
@@ -31,7 +32,8 @@ print(f"{results.count('Pass')} passed, {results.count('Fail')} failed, {results
 PY
     exit $status ;;
 DuplicateFileFinder|SpaceChecker)
-    display mono "bin/$1.exe" ;;
+    # From bin/, where Space Checker finds DuplicateFileFinder.exe by its bare name.
+    cd bin && display mono "$1.exe" ;;
 *)
     sed -n 2,5p "$0"; exit 2 ;;
 esac

@@ -135,14 +135,12 @@ Public Class DuplicateFileFinderTests
 
     <Fact>
     Public Sub DoubleClick_HandsTheFileToTheOpener()
-        Dim log As String = Path.Combine(root, "opened.log")
-        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", log)
+        Dim log As String = OpenerLog(root)
         Search(root, "*.dat")
         form.lstResults.SelectedIndex = 0
         form.lstDuplicates.SetSelected(0, True)
         Raise(form.lstDuplicates, "OnDoubleClick", EventArgs.Empty)
-        WaitFor(Function() File.Exists(log))
-        Assert.Contains(CStr(form.lstDuplicates.Items(0)), File.ReadAllText(log))
+        Assert.Equal(New String() {CStr(form.lstDuplicates.Items(0))}, Opened(log, 1))
     End Sub
 
     <Fact>

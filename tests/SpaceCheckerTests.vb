@@ -164,6 +164,63 @@ Public Class SpaceCheckerTests
         Assert.Equal("View - Detailed View", Field(form, "strView"))
     End Sub
 
+    ''' <summary>Clicks the toolbar button captioned caption.</summary>
+    Private Sub ClickToolbar(ByVal caption As String)
+        Dim bar As ToolBar = form.cmdBar.Controls.OfType(Of ToolBar)().Single()
+        Raise(bar, "OnButtonClick", New ToolBarButtonClickEventArgs(bar.Buttons.Cast(Of ToolBarButton).Single(Function(b) b.Text = caption)))
+    End Sub
+
+    <Fact>
+    Public Sub Toolbar_ScansOpensAboutAndHelpAndSavesShowSteps()
+        form.cboPath.Text = root
+        ClickToolbar("Scan")
+        WaitFor(Function() Rows().Any(Function(r) CStr(r("DirLocation")) = "Total"))
+        Dim about As List(Of String) = Answer("About Space Checker 5...", "Close")
+        ClickToolbar("About")
+        Dim help As List(Of String) = Answer("Space Checker 5 Help...", "Close")
+        ClickToolbar("Help")
+        Dim said As String = Nothing
+        SaveSetting("Space Checker 5", "Main", "ShowSteps", "No")
+        OnDialog("Information...", Sub(box)
+                                       said = MessageText(box)
+                                       box.Close()
+                                   End Sub)
+        ClickToolbar("Show steps")
+        Assert.Equal(New String() {"About Space Checker 5..."}, about)
+        Assert.Equal(New String() {"Space Checker 5 Help..."}, help)
+        Assert.Equal("Steps will be show next time Space Checker 5 is started.", said)
+        Assert.Equal("Yes", GetSetting("Space Checker 5", "Main", "ShowSteps"))
+    End Sub
+
+    <Fact>
+    Public Sub ToolbarDuplicateFileFinder_StartsItFromTheProgramsFolder()
+        Dim before As List(Of Integer) = Finders()
+        ClickToolbar("Duplicate File Finder")
+        WaitFor(Function() Finders().Except(before).Any())
+        Dim started As Process = Process.GetProcessById(Finders().Except(before).Single())
+        Threading.Thread.Sleep(3000)
+        Assert.False(started.HasExited)
+        started.Kill()
+    End Sub
+
+    ''' <summary>The processes that run DuplicateFileFinder.exe.</summary>
+    Private Shared Function Finders() As List(Of Integer)
+        Dim found As New List(Of Integer)
+        For Each folder As String In Directory.GetDirectories("/proc")
+            Dim id As Integer
+            If Integer.TryParse(Path.GetFileName(folder), id) AndAlso File.Exists(folder & "/cmdline") AndAlso File.ReadAllText(folder & "/cmdline").Contains("DuplicateFileFinder.exe") Then found.Add(id)
+        Next
+        Return found
+    End Function
+
+    <Fact>
+    Public Sub ReminderTimer_ShowsTheReminderAndStartsAgain()
+        Dim shown As List(Of String) = Answer("Register Space Checker 5...", "No")
+        Raise(form.tmrAnnoy, "OnTick", EventArgs.Empty)
+        Assert.Equal(New String() {"Register Space Checker 5..."}, shown)
+        Assert.True(form.tmrAnnoy.Enabled)
+    End Sub
+
     <Fact>
     Public Sub Closing_StopsARunningScanAndShowsTheSplash()
         form.cboPath.Text = "/usr"

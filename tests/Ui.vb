@@ -17,15 +17,15 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Watches for the next window titled title and, once it shows, hands it to act; the returned
-    ''' list gets the title once that happened.
+    ''' Watches for the next window titled title and, once it shows, hands the newest such to act;
+    ''' the returned list gets the title once that happened.
     ''' </summary>
     Public Function OnDialog(ByVal title As String, ByVal act As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String)
         Dim watch As New Timer With {.Interval = 100}
         AddHandler watch.Tick,
             Sub()
-                For Each dialog As Form In Application.OpenForms
+                For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Reverse()
                     If dialog.Text = title AndAlso dialog.Visible Then
                         watch.Stop()
                         seen.Add(title)
@@ -52,10 +52,28 @@ Module Ui
         Return Nothing
     End Function
 
-    ''' <summary>Raises a control's own event as the toolkit does, through its On... method.</summary>
-    Public Sub Raise(ByVal target As Control, ByVal onEvent As String, ByVal e As EventArgs)
+    ''' <summary>Raises a control's or a timer's own event as the toolkit does, through its On... method.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal onEvent As String, ByVal e As EventArgs)
         target.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
     End Sub
+
+    ''' <summary>Points the opener stand-in at a new log in folder and gives the log's path.</summary>
+    Public Function OpenerLog(ByVal folder As String) As String
+        Dim log As String = Path.Combine(folder, "opened.log")
+        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", log)
+        Return log
+    End Function
+
+    ''' <summary>What the opener stand-in was asked to open, once it has been asked count times.</summary>
+    Public Function Opened(ByVal log As String, ByVal count As Integer) As String()
+        WaitFor(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = count)
+        Return File.ReadAllLines(log)
+    End Function
+
+    ''' <summary>The message a message box shows (Mono's box draws it from this field).</summary>
+    Public Function MessageText(ByVal box As Form) As String
+        Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
+    End Function
 
     ''' <summary>Makes a symbolic link name that leads to target.</summary>
     Public Sub Link(ByVal target As String, ByVal name As String)

@@ -107,22 +107,22 @@ Public Class frmAbout
     ''' </summary>
     Private Sub frmAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
 
-        System.Diagnostics.Process.Start("http://www.melvozo.co.uk")
+        Opener.Open("http://www.melvozo.co.uk")
 
     End Sub
 
     Private Sub imgLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgLogo.Click
-        System.Diagnostics.Process.Start("http://www.melvozo.co.uk")
+        Opener.Open("http://www.melvozo.co.uk")
 
     End Sub
 
     Private Sub pnlAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pnlAbout.Click
-        System.Diagnostics.Process.Start("http://www.melvozo.co.uk")
+        Opener.Open("http://www.melvozo.co.uk")
 
     End Sub
 
     Private Sub pnlInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pnlInfo.Click
-        System.Diagnostics.Process.Start("http://www.melvozo.co.uk")
+        Opener.Open("http://www.melvozo.co.uk")
 
     End Sub
 End Class

@@ -217,7 +217,7 @@ Partial Public Class frmRegister
 
     Private Sub Label5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label5.Click
 
-        Process.Start("http://www.vendor.example/softwareregistrations.asp")
+        Opener.Open("http://www.vendor.example/softwareregistrations.asp")
 
     End Sub
 

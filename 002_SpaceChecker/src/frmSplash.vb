@@ -73,7 +73,7 @@ Public Class frmSplash
     End Sub
 
     Private Sub imgSplash_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgSplash.Click
-        Process.Start("http://www.melvozo.example")
+        Opener.Open("http://www.melvozo.example")
         Me.Close()
 
     End Sub
