@@ -88,9 +88,10 @@ Public Class SpaceCheckerDialogTests
     <Theory>
     <InlineData("Yes", True)>
     <InlineData("No", False)>
-    <InlineData("", True)>
+    <InlineData(Nothing, True)>
     Public Sub SplashLink_ClosesItAndOpensStepsUnlessSetToNo(ByVal showSteps As String, ByVal opens As Boolean)
-        SaveSetting("Space Checker 5", "Main", "ShowSteps", showSteps)
+        SaveSetting("Space Checker 5", "Main", "ShowSteps", If(showSteps, "unset below"))
+        If showSteps Is Nothing Then DeleteSetting("Space Checker 5", "Main", "ShowSteps")
         Dim splash As frmSplash = Showing(Of frmSplash)()
         Raise(splash.lnkClose, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
         Assert.True(splash.IsDisposed)

@@ -39,8 +39,8 @@ Public Class frmMain
     ''' <summary>
     ''' Runs on searchThread. Hashes the starting directory's own files, recurses into
     ''' subdirectories, then has showResults fill lstResults with one entry per duplicate group.
-    ''' The controls are changed on the form's own thread (Invoke): Mono's fail when another
-    ''' thread changes them.
+    ''' The controls are changed on the form's own thread (Invoke): under Mono they fail when
+    ''' another thread changes them.
     ''' </summary>
     Private Sub threadProcedure()
         Me.Invoke(New MethodInvoker(Sub() Me.lblInfo.Text = "Scanning: " + directory))

@@ -108,9 +108,9 @@ Public Class frmMain
                     fi = CType(fsi, FileInfo)
                     sizeOfDirectory += fi.Length
                     sizeofFolder += fi.Length
-                ElseIf (fsi.Attributes And FileAttributes.ReparsePoint) = 0 Then
                     ' A folder that links elsewhere (a reparse point; under Linux a symbolic link,
                     ' which may lead back up the tree) is not entered: its space counts where it lies.
+                ElseIf (fsi.Attributes And FileAttributes.ReparsePoint) = 0 Then
 
                     foldersScanned += 1
 
@@ -599,7 +599,7 @@ Public Class frmMain
     End Sub
 
     Private Sub tvwFolders_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvwFolders.DoubleClick
-        'Grab the selected node and get the FullPath that will give us a valid directory.
+        'Grab the selected node and get the path that will give us a valid directory.
 
         directory = NodePath(tvwFolders.SelectedNode)
 
