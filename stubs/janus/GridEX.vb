@@ -3,7 +3,6 @@
 ' by a WinForms ListView in Details view.
 
 Imports System.ComponentModel
-Imports System.Threading
 
 Namespace Janus.Windows.GridEX
 
@@ -11,7 +10,7 @@ Namespace Janus.Windows.GridEX
         Inherits Control
         Implements ISupportInitialize
 
-        ''' <summary>Raised once for each record row as it is shown.</summary>
+        ''' <summary>Raised for each record row as it is shown.</summary>
         Public Event FormattingRow(sender As Object, e As RowLoadEventArgs)
 
         Public Property AllowEdit As InheritableBoolean
@@ -36,7 +35,7 @@ Namespace Janus.Windows.GridEX
             End Set
         End Property
 
-        ''' <summary>The DataTable whose rows are shown; its changes may come from any thread.</summary>
+        ''' <summary>The DataTable whose rows are shown, kept up as rows are added or cleared.</summary>
         Public Property DataSource As Object
             Get
                 Return table
@@ -69,7 +68,6 @@ Namespace Janus.Windows.GridEX
         Private ReadOnly images As New ImageList
         Private columns As New List(Of Column)
         Private table As DataTable
-        Private syncPending As Integer
 
         Public Sub New()
             Controls.Add(list)
@@ -122,32 +120,18 @@ Namespace Janus.Windows.GridEX
             Next
             FitColumns()
             list.EndUpdate()
-            Sync()
+            ShowRows()
         End Sub
 
-        ''' <summary>
-        ''' Brings the shown items in line with the table's rows: keeps the items that still show the
-        ''' row at their index, drops the rest and adds items for the rows after them.
-        ''' </summary>
-        Private Sub Sync()
-            Interlocked.Exchange(syncPending, 0)
-            Dim rows As New List(Of DataRow)
+        ''' <summary>Shows the table's rows again, raising FormattingRow for each.</summary>
+        Private Sub ShowRows()
+            list.BeginUpdate()
+            list.Items.Clear()
             If table IsNot Nothing Then
-                For i = 0 To table.Rows.Count - 1
-                    If table.Rows(i).RowState <> DataRowState.Deleted Then rows.Add(table.Rows(i))
+                For Each row As DataRow In table.Rows
+                    If row.RowState <> DataRowState.Deleted Then list.Items.Add(MakeItem(row, list.Items.Count))
                 Next
             End If
-            Dim same = 0
-            While same < list.Items.Count AndAlso same < rows.Count AndAlso list.Items(same).Tag Is rows(same)
-                same += 1
-            End While
-            list.BeginUpdate()
-            While list.Items.Count > same
-                list.Items.RemoveAt(list.Items.Count - 1)
-            End While
-            For i = same To rows.Count - 1
-                list.Items.Add(MakeItem(rows(i), i))
-            Next
             list.EndUpdate()
         End Sub
 
@@ -180,26 +164,8 @@ Namespace Janus.Windows.GridEX
             Return value.ToString()
         End Function
 
-        ''' <summary>
-        ''' Runs on the thread that changed the table. Before the handle exists nothing is touched
-        ''' (OnHandleCreated shows every row); afterwards one Sync is queued on the control's thread.
-        ''' </summary>
         Private Sub TableChanged(sender As Object, e As EventArgs)
-            If Not IsHandleCreated OrElse IsDisposed Then Return
-            If Not InvokeRequired Then
-                Sync()
-            ElseIf Interlocked.Exchange(syncPending, 1) = 0 Then
-                Try
-                    BeginInvoke(New MethodInvoker(AddressOf Sync))
-                Catch ex As InvalidOperationException
-                    ' The handle went away meanwhile; a new one rebuilds the rows.
-                End Try
-            End If
-        End Sub
-
-        Protected Overrides Sub OnHandleCreated(e As EventArgs)
-            MyBase.OnHandleCreated(e)
-            Sync()
+            ShowRows()
         End Sub
 
         Protected Overrides Sub OnResize(e As EventArgs)
