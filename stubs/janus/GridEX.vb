@@ -113,7 +113,6 @@ Namespace Janus.Windows.GridEX
         Private Sub Rebuild()
             ReadLayout()
             list.BeginUpdate()
-            list.Items.Clear()
             list.Columns.Clear()
             For Each col In columns
                 list.Columns.Add(col.Caption, col.Width)
@@ -142,7 +141,7 @@ Namespace Janus.Windows.GridEX
                 gridRow.Cells(col.Key) = New GridEXCell With {.Value = value}
             Next
             RaiseEvent FormattingRow(Me, New RowLoadEventArgs(gridRow))
-            Dim item As New ListViewItem With {.Tag = row}
+            Dim item As New ListViewItem
             For i = 0 To columns.Count - 1
                 Dim cell = gridRow.Cells(columns(i).Key)
                 Dim text = If(columns(i).IsImage, "", FormatValue(cell.Value, columns(i).FormatString))
