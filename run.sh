@@ -3,6 +3,7 @@
 #   ./run.sh test                  install what is missing, build, run all tests under Xvfb
 #   ./run.sh DuplicateFileFinder   start a program (on $DISPLAY, or inside xvfb-run without one)
 #   ./run.sh SpaceChecker
+#   ./run.sh UserControl1          the example program of Space Checker's bar-chart control
 set -euo pipefail
 cd "$(dirname "$0")"
 
@@ -31,9 +32,9 @@ results = [t.get('result') for t in tests]
 print(f"{results.count('Pass')} passed, {results.count('Fail')} failed, {results.count('Skip')} skipped")
 PY
     exit $status ;;
-DuplicateFileFinder|SpaceChecker)
+DuplicateFileFinder|SpaceChecker|UserControl1)
     # From bin/, where Space Checker finds DuplicateFileFinder.exe by its bare name.
     cd bin && display mono "$1.exe" ;;
 *)
-    sed -n 2,5p "$0"; exit 2 ;;
+    sed -n 2,6p "$0"; exit 2 ;;
 esac

@@ -125,12 +125,33 @@ Public Class SpaceCheckerDialogTests
     End Sub
 
     <Fact>
+    Public Sub About_ShowsItsProductListOnTheScreen()
+        Dim about As frmAbout = Showing(Of frmAbout)()
+        Dim area As Rectangle = about.pnlInfo.RectangleToScreen(about.pnlInfo.ClientRectangle)
+        ' Once the box has settled, what the form's Paint draws on pnlInfo is still on the screen.
+        Dim settled As Date = Now.AddSeconds(1)
+        WaitFor(Function() Now > settled)
+        Using screen As New Bitmap(area.Width, area.Height), g As Graphics = Graphics.FromImage(screen)
+            g.CopyFromScreen(area.Location, Point.Empty, area.Size)
+            Assert.True(Enumerable.Range(0, area.Width).Any(Function(x) screen.GetPixel(x, 12).ToArgb() <> Color.White.ToArgb()))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UserControl1_PaintsBarsOfItsItemsAndAClickAddsOne()
         Dim host As New Form With {.ClientSize = New Size(400, 300)}
         Dim chart As New UserControl1
+        chart.DataItems.Add("/data", 0.5, 100)
+        ' A repaint of a narrow strip, which Mono asks for once the divider labels are added, returns.
+        Dim narrow As New Threading.Thread(Sub()
+                                               Using strip As New Bitmap(1, 10), g As Graphics = Graphics.FromImage(strip)
+                                                   Raise(chart, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 1, 10)))
+                                               End Using
+                                           End Sub) With {.IsBackground = True}
+        narrow.Start()
+        Assert.True(narrow.Join(5000), "The paint of a narrow strip did not return.")
         host.Controls.Add(chart)
         host.Show()
-        chart.DataItems.Add("/data", 0.5, 100)
         Raise(chart, "OnClick", EventArgs.Empty)
         Assert.Equal(New String() {"/data", "C:\Test 10"}, chart.DataItems.Cast(Of DataItem).Select(Function(item) item.FolderName))
         Using picture As New Bitmap(chart.Width, chart.Height)

@@ -104,8 +104,8 @@ Partial Public Class UserControl1
 
         ' Make grid
         '   Compute grid scale
-        Dim intRight As Int32 = e.ClipRectangle.Width - 1 - intBarRightMargin
-        ' Pixels per size unit across the bar area; a 328 px wide clip gives a right edge of 307,
+        Dim intRight As Int32 = Me.Width - 1 - intBarRightMargin
+        ' Pixels per size unit across the bar area; a 328 px wide control gives a right edge of 307,
         ' so 157 px over a maximum of 100 is 1.57 px per unit.
         Dim dblScaleFactor As Double = CDbl(intRight - intBarLeft) / prpobjDataItems.MaximumSize
         Dim dblScaleFactorLabels As Double = dblScaleFactor

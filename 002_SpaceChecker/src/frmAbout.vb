@@ -9,10 +9,10 @@ Public Class frmAbout
     End Sub
 
     ''' <summary>
-    ''' Runs on every repaint of the form and draws straight onto both panels, so banner and product
-    ''' list are redrawn with it.
+    ''' Runs on every repaint of the form or of either panel and draws straight onto both panels,
+    ''' so banner and product list are redrawn after the panels paint themselves.
     ''' </summary>
-    Private Sub frmAbout_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub frmAbout_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint, pnlAbout.Paint, pnlInfo.Paint
 
         Dim MI As Graphics = Me.pnlAbout.CreateGraphics
         ' Both coordinates come from the panel's Top; pnlAbout sits at 0,0, so the gradient starts

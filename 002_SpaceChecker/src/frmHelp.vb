@@ -13,7 +13,7 @@ Public Class frmHelp
 
     End Sub
 
-    Private Sub frmHelp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub frmHelp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint, pnlTop.Paint
         Dim g As System.Drawing.Graphics
         Dim br As LinearGradientBrush
         Dim size_cents As SizeF

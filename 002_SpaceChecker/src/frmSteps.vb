@@ -15,7 +15,7 @@ Public Class frmSteps
 
     End Sub
 
-    Private Sub frmSteps_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub frmSteps_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint, pnlAbout.Paint
         Dim grfx As Graphics = Me.pnlAbout.CreateGraphics()
         Dim p As Point
 
