@@ -98,12 +98,17 @@ Public Class DuplicateFileFinderTests
         Assert.Equal(0, form.lstResults.Items.Count)
     End Sub
 
-    <Fact>
-    Public Sub Stop_CancelsARunningScan()
+    ''' <summary>Starts a scan of every file below /usr, which takes a while, and waits until it runs.</summary>
+    Private Sub StartLongScan()
         form.cboLocation.Text = "/usr"
         form.cboFileType.Text = "*.*"
         form.btnSearch.PerformClick()
         WaitFor(Function() form.staProgress.Text.StartsWith("Scanning: /usr/"))
+    End Sub
+
+    <Fact>
+    Public Sub Stop_CancelsARunningScan()
+        StartLongScan()
         form.btnSearch.PerformClick()
         Assert.Equal("User cancelled scan...", form.lblInfo.Text)
         Assert.Equal("Search", form.btnSearch.Text)
@@ -144,9 +149,11 @@ Public Class DuplicateFileFinderTests
     End Sub
 
     <Fact>
-    Public Sub CloseButton_ClosesTheProgram()
+    Public Sub CloseButton_StopsARunningScanAndClosesTheProgram()
+        StartLongScan()
         form.btnClose.PerformClick()
         Assert.True(form.IsDisposed)
+        Assert.False(form.searchThread.IsAlive)
     End Sub
 
 End Class

@@ -198,6 +198,10 @@ Public Class frmMain
 
         g.DrawString("Help", fFont18, fBrush, 5, 190)
 
+        br.Dispose()
+        cInner.Dispose()
+        cOuter.Dispose()
+        g.Dispose()
     End Sub
 
 
@@ -285,6 +289,11 @@ Public Class frmMain
 
         textNum = g.MeasureString("Melvozo", fFont18)
         g.DrawString("Melvozo", fFont18, fBrush, Me.pnlTop.Width - textNum.Width - 5, Me.pnlTop.Height / 2)
+
+        br.Dispose()
+        cInner.Dispose()
+        cOuter.Dispose()
+        g.Dispose()
     End Sub
 
     Private Sub cboLocation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLocation.SelectedIndexChanged
@@ -317,12 +326,14 @@ Public Class frmMain
                     returnValue = MsgBox("Do you really want to delete:" & vbNewLine & Me.lstDuplicates.Items.Item(Me.lstDuplicates.SelectedIndex).ToString, CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Delete file?")
                 End If
                 If returnValue = MsgBoxResult.Yes Then
-                    ' Every item is a path string, added in lstResults_SelectedIndexChanged.
-                    For Each fileToDelete As String In Me.lstDuplicates.SelectedItems
+                    ' Every item is a path string, added in lstResults_SelectedIndexChanged. A file
+                    ' that could not be deleted is unselected, so it stays in the lists below.
+                    For Each fileToDelete As String In New ArrayList(Me.lstDuplicates.SelectedItems)
                         Try
                             File.Delete(fileToDelete)
 
                         Catch err As UnauthorizedAccessException
+                            Me.lstDuplicates.SelectedItems.Remove(fileToDelete)
                         Catch err2 As FileNotFoundException
 
                         End Try
@@ -353,6 +364,9 @@ Public Class frmMain
                 MsgBox("You do not have sufficient privalages to access the specified file.", MsgBoxStyle.Critical, "Error...")
             Catch err2 As FileNotFoundException
                 MsgBox("The file was not found.", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Error...")
+            Catch err3 As System.ComponentModel.Win32Exception
+                ' Process.Start throws this for a file it cannot open: missing, or with no program for it.
+                MsgBox(err3.Message, MsgBoxStyle.Critical, "Error...")
             End Try
         End If
     End Sub
@@ -362,15 +376,16 @@ Public Class frmMain
         Me.Invoke(New MethodInvoker(Sub() Me.staProgress.Text = "Scanning: " & file))
 
         'Custom generating a hash table passed in the file to open and create some hash values
-        Dim toOpen As New FileStream(file, FileMode.Open, FileAccess.Read)
-        Dim hash As Byte(), sha As New SHA1Managed(), hashV As String
-        hash = sha.ComputeHash(toOpen)
-        For Each value In hash
-            hashV = hashV & Hex(value)
-        Next value
-        ' Files with identical content give the same hash string and so land under the same key.
-        Me.flHashTable.Add(hashV, file)
-        toOpen.Close()
+        ' Using closes the file even when reading fails or Stop aborts the scan during hashing.
+        Using toOpen As New FileStream(file, FileMode.Open, FileAccess.Read)
+            Dim hash As Byte(), sha As New SHA1Managed(), hashV As String
+            hash = sha.ComputeHash(toOpen)
+            For Each value In hash
+                hashV = hashV & Hex(value)
+            Next value
+            ' Files with identical content give the same hash string and so land under the same key.
+            Me.flHashTable.Add(hashV, file)
+        End Using
     End Sub
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
@@ -437,6 +452,15 @@ Public Class frmMain
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' A running scan is stopped first: it changes the form's controls, which are gone once the
+        ' form has closed.
+        If searchThread IsNot Nothing AndAlso searchThread.IsAlive Then
+            searchThread.Abort()
+            searchThread.Join()
+        End If
     End Sub
 
 End Class
