@@ -142,10 +142,14 @@ Public Class SpaceCheckerDialogTests
         Dim host As New Form With {.ClientSize = New Size(400, 300)}
         Dim chart As New UserControl1
         chart.DataItems.Add("/data", 0.5, 100)
-        ' A repaint of a narrow strip, which Mono asks for once the divider labels are added, returns.
+        ' A repaint of a narrow strip, which Mono asks for once the divider labels are added,
+        ' returns; so does one of a control too narrow for a bar area.
         Dim narrow As New Threading.Thread(Sub()
                                                Using strip As New Bitmap(1, 10), g As Graphics = Graphics.FromImage(strip)
                                                    Raise(chart, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 1, 10)))
+                                                   chart.Width = 160
+                                                   Raise(chart, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 1, 10)))
+                                                   chart.Width = 328
                                                End Using
                                            End Sub) With {.IsBackground = True}
         narrow.Start()
@@ -159,6 +163,34 @@ Public Class SpaceCheckerDialogTests
             Assert.Equal(Color.FromArgb(107, 146, 255).ToArgb(), picture.GetPixel(chart.Width - 2, chart.Height - 2).ToArgb())
             Assert.Equal(Color.LightBlue.ToArgb(), picture.GetPixel(300, 25).ToArgb())
         End Using
+        For Each name As String In {"/b", "/c", "/d", "/e"}
+            chart.DataItems.Add(name, 0.5, 100)
+        Next
+        ' A repaint of a strip further down, once uncovered, draws the sixth row that lies in it.
+        Using picture As New Bitmap(chart.Width, chart.Height), g As Graphics = Graphics.FromImage(picture)
+            Raise(chart, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 100, chart.Width, 50)))
+            Assert.Equal(Color.LightBlue.ToArgb(), picture.GetPixel(300, 120).ToArgb())
+        End Using
+        Assert.Equal(chart.DataItems.Count, chart.Controls.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ChartViews_PaintTheirBackgroundFromTheirOwnCorner()
+        Dim host As New Form With {.ClientSize = New Size(400, 300)}
+        Dim views As New List(Of uctlViewBase) From {
+            New uctlBarChart With {.Bounds = New Rectangle(0, 100, 200, 100)},
+            New uctlPieChart With {.Bounds = New Rectangle(200, 100, 200, 100)}}
+        host.Controls.AddRange(views.ToArray())
+        host.Show()
+        Dim settled As Date = Now.AddSeconds(1)
+        WaitFor(Function() Now > settled)
+        For Each view As uctlViewBase In views
+            Using screen As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(screen)
+                g.CopyFromScreen(view.PointToScreen(New Point(3, 3)), Point.Empty, New Size(1, 1))
+                Dim corner As Color = screen.GetPixel(0, 0)
+                Assert.True(Math.Abs(CInt(corner.R) - vars.clrBeginGradient.R) < 10 AndAlso Math.Abs(CInt(corner.B) - vars.clrBeginGradient.B) < 10, view.MenuName & ": " & corner.ToString())
+            End Using
+        Next
     End Sub
 
 End Class

@@ -91,10 +91,15 @@ Public Class SpaceCheckerTests
         Assert.Equal(300000, form.tmrAnnoy.Interval)
     End Sub
 
+    ''' <summary>Picks drive in the path list, as a user does.</summary>
+    Private Sub Pick(ByVal drive As String)
+        form.cboPath.SelectedIndex = form.cboPath.Items.IndexOf(drive)
+        Raise(form.cboPath, "OnSelectedIndexChanged", EventArgs.Empty)
+    End Sub
+
     <Fact>
     Public Sub PickingADrive_AddsItsRowOnce()
-        form.cboPath.SelectedIndex = form.cboPath.Items.IndexOf("/")
-        Raise(form.cboPath, "OnSelectedIndexChanged", EventArgs.Empty)
+        Pick("/")
         Dim drive As DataRow = Drives().Rows.Cast(Of DataRow).Single()
         Dim disk As New DriveInfo("/")
         Assert.Equal("/", drive("DriveLetter"))
@@ -103,6 +108,13 @@ Public Class SpaceCheckerTests
         Dim used As Long = CLng(Field(form, "driveSize"))
         Assert.Equal(CInt(used / disk.TotalSize * 100) & "%", drive("PercentUsed"))
         Assert.Equal(CInt((disk.TotalSize - used) / disk.TotalSize * 100) & "%", drive("PercentFree"))
+        ' Another drive, then "/" once more: its row is not added again, but the scan's share of
+        ' used space is of "/" again, not of the drive picked last.
+        form.cboPath.Items.Add("/dev/shm")
+        Pick("/dev/shm")
+        Pick("/")
+        Assert.Equal(2, Drives().Rows.Count)
+        Assert.InRange(CLng(Field(form, "driveSize")), used - used \ 100, used + used \ 100)
     End Sub
 
     <Fact>
@@ -162,6 +174,36 @@ Public Class SpaceCheckerTests
         form.mnuView.MenuItems(0).PerformClick()
         Assert.True(Views()(0).Visible)
         Assert.Equal("View - Detailed View", Field(form, "strView"))
+    End Sub
+
+    <Fact>
+    Public Sub BarChart_ShowsItsRowsWithOneDividerEachAndReturnsWhenNarrow()
+        For i As Integer = 1 To 20
+            Directory.CreateDirectory(Path.Combine(root, "empty" & i))
+        Next
+        ScanRoot()
+        form.mnuView.MenuItems(1).PerformClick()
+        Dim bar As uctlBarChart = CType(Views()(1), uctlBarChart)
+        Dim settled As Date = Now.AddSeconds(1)
+        WaitFor(Function() Now > settled)
+        ' Once shown, the first row's bar (its left edge) is on the screen, over the background.
+        Using screen As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(screen)
+            g.CopyFromScreen(bar.PointToScreen(New Point(150, 30)), Point.Empty, New Size(1, 1))
+            Assert.Equal(Color.DarkSlateBlue.ToArgb(), screen.GetPixel(0, 0).ToArgb())
+        End Using
+        bar.Refresh()
+        bar.Refresh()
+        Assert.Equal(bar.DataItems.Count, bar.Controls.Count)
+        ' At 171 px or less there is no bar area; the paint still returns.
+        bar.Dock = DockStyle.None
+        bar.Width = 160
+        Dim narrow As New Threading.Thread(Sub()
+                                               Using picture As New Bitmap(160, bar.Height), g As Graphics = Graphics.FromImage(picture)
+                                                   Raise(bar, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 160, bar.Height)))
+                                               End Using
+                                           End Sub) With {.IsBackground = True}
+        narrow.Start()
+        Assert.True(narrow.Join(5000), "The paint of a narrow bar chart did not return.")
     End Sub
 
     ''' <summary>Clicks the toolbar button captioned caption.</summary>

@@ -82,20 +82,22 @@ Partial Public Class UserControl1
         g = e.Graphics
 
         ' Make background
-        brs = New Pen(clrBackground).Brush
+        brs = New SolidBrush(clrBackground)
 
         g.FillRectangle(brs, e.ClipRectangle)
+        brs.Dispose()
 
         ' Add spotlight
         For i As Int32 = intSpotHighlightSteps To 1 Step -1
-            brs = New Pen(Color.FromArgb(6, clrSpotHighlight)).Brush
+            brs = New SolidBrush(Color.FromArgb(6, clrSpotHighlight))
             ' Each of the 45 passes draws a smaller circle at alpha 6 centred at 20% of width and
-            ' height, so the overlaps brighten toward the centre; the largest spans the full clip
-            ' width.
-            Dim intSpotSize As Int32 = CInt((dblSpotHighlightSize * e.ClipRectangle.Width) * (i / intSpotHighlightSteps))
-            Dim intLeft As Int32 = CInt((dblSpotHighlightX * e.ClipRectangle.Width) - (intSpotSize / 2))
-            Dim intTop As Int32 = CInt((dblSpotHighlightY * e.ClipRectangle.Height) - (intSpotSize / 2))
+            ' height, so the overlaps brighten toward the centre; the largest spans the full
+            ' control width.
+            Dim intSpotSize As Int32 = CInt((dblSpotHighlightSize * Me.Width) * (i / intSpotHighlightSteps))
+            Dim intLeft As Int32 = CInt((dblSpotHighlightX * Me.Width) - (intSpotSize / 2))
+            Dim intTop As Int32 = CInt((dblSpotHighlightY * Me.Height) - (intSpotSize / 2))
             g.FillEllipse(brs, intLeft, intTop, intSpotSize, intSpotSize)
+            brs.Dispose()
         Next
 
         ' The scale divides by MaximumSize, so with a zero maximum only the background and
@@ -110,8 +112,9 @@ Partial Public Class UserControl1
         Dim dblScaleFactor As Double = CDbl(intRight - intBarLeft) / prpobjDataItems.MaximumSize
         Dim dblScaleFactorLabels As Double = dblScaleFactor
         ' The label step grows by 10% until grid lines are at least 50 px apart; at 20 px per unit
-        ' it takes ten passes to reach about 51.9 px.
-        Do While dblScaleFactorLabels < intScaleLineMinimumSpacing
+        ' it takes ten passes to reach about 51.9 px. A control too narrow for a bar area (171 px
+        ' or less) gives no step to grow.
+        Do While dblScaleFactorLabels > 0 AndAlso dblScaleFactorLabels < intScaleLineMinimumSpacing
             dblScaleFactorLabels *= 1.1
         Loop
         Dim intX As Int32 = intBarLeft
@@ -126,12 +129,14 @@ Partial Public Class UserControl1
             intSize = CInt((intX - intBarLeft) / dblScaleFactor)
 
             g.DrawString(Format(intSize, "0.00") & "MB", Me.Font, Brushes.Black, intX, intScaleLabelTop, fmtScaleLabel)
-            g.DrawLine(Pens.PowderBlue, intX, intScaleLineTop, intX, e.ClipRectangle.Height)
+            g.DrawLine(Pens.PowderBlue, intX, intScaleLineTop, intX, Me.Height)
 
             intX += CInt(dblScaleFactorLabels)
         Loop
 
         Dim intY As Int32 = intScaleLineTop + intBarVerticalMargin
+        ' A row keeps the button an earlier paint gave it; only rows without one get one.
+        Dim intRow As Int32 = 0
 
         For Each itmCurrent As DataItem In prpobjDataItems
 
@@ -150,20 +155,23 @@ Partial Public Class UserControl1
             End With
 
             ' Add button
-            Dim btnNew As New Label
-            With btnNew
-                .Top = intY
-                .Width = 1
-                .BackColor = clrBackground
-            End With
+            If Me.Controls.Count <= intRow Then
+                Dim btnNew As New Label
+                With btnNew
+                    .Top = intY
+                    .Width = 1
+                    .BackColor = clrBackground
+                End With
 
-            Me.Controls.Add(btnNew)
+                Me.Controls.Add(btnNew)
+            End If
+            intRow += 1
 
             ' Each row takes 18 px: a 15 px bar plus a 3 px gap.
             intY += (intBarHeight + intBarVerticalMargin)
 
             ' The check comes after advancing, so the last row drawn may be partly clipped.
-            If intY > e.ClipRectangle.Height Then Exit Sub
+            If intY > Me.Height Then Exit Sub
         Next
     End Sub
 

@@ -59,13 +59,14 @@ Public Class uctlBarChart
             Me.Invalidate()
         Else
             MyBase.OnPaint(e)
-            ' Draw control border
-            Dim gr As Graphics = Me.CreateGraphics
+            ' Draw control border, on the paint's own Graphics: it covers only the area this paint
+            ' redraws, so rows drawn before, outside that area, stay on the screen.
+            Dim gr As Graphics = e.Graphics
             Dim r As RectangleF
             If Me.Height = 0 Then
-                r = New RectangleF(Me.Top, Me.Top, Me.Width, e.ClipRectangle.Height)
+                r = New RectangleF(0, 0, Me.Width, e.ClipRectangle.Height)
             Else
-                r = New RectangleF(Me.Top, Me.Top, Me.Width, Me.Height)
+                r = New RectangleF(0, 0, Me.Width, Me.Height)
             End If
             e.Graphics.TextRenderingHint = TextRenderingHint.AntiAlias
             Dim br As New LinearGradientBrush(r, clrBeginGradient, clrEndGradient, LinearGradientMode.Vertical)
@@ -75,6 +76,9 @@ Public Class uctlBarChart
             p = New Pen(Color.FromKnownColor(KnownColor.ControlDark))
             gr.DrawRectangle(p2, r.Top + 1, r.Top + 1, r.Width, r.Height)
             gr.DrawRectangle(p, r.Top, r.Top, r.Width - 1, r.Height - 1)
+            br.Dispose()
+            p.Dispose()
+            p2.Dispose()
 
             ' With no items, a centred message is drawn instead of the chart.
             If prpobjDataItems.Count = 0 Then
@@ -84,6 +88,7 @@ Public Class uctlBarChart
                 Dim ptMessageStart As Point = New Point(Me.ClientSize.Width / 2, Me.ClientSize.Height / 2)
                 ptMessageStart.Offset(-szMessageSize.Width / 2, -szMessageSize.Height / 2)
                 e.Graphics.DrawString("No data to display.", fnt, fBrush, ptMessageStart.X, ptMessageStart.Y)
+                fnt.Dispose()
             Else
                 Dim g As Graphics = e.Graphics
                 Dim dataMax As Long = prpobjDataItems.MaximumSize
@@ -101,7 +106,8 @@ Public Class uctlBarChart
                     Dim dblPixelSpacing As Double = dblPixelsPerUnit
 
                     ' Reduce the number of line-labels until they're no closer than nn pixels.
-                    Do While dblPixelSpacing < intScaleLineMinimumSpacing
+                    ' A control too narrow for a bar area (171 px or less) gives no spacing to grow.
+                    Do While dblPixelSpacing > 0 AndAlso dblPixelSpacing < intScaleLineMinimumSpacing
                         dblPixelSpacing = dblPixelSpacing * 1.1
                     Loop
 
@@ -118,7 +124,7 @@ Public Class uctlBarChart
                         ' reads "1.50GB".
                         If dataMax > 1024 Then
                             ' Display in GigaBytes
-                            g.DrawString(Format(sngValue / 1024, "0.00") & "GB", Me.Font, fBrush, x, intScaleLabelTop, sf)
+                            g.DrawString(Format(sngValue / 1024, "0.00") & "GB", Me.Font, fBrush, x, intScaleLabelTop + Me.AutoScrollPosition.Y, sf)
                         Else
                             ' Display in MBytes
                             g.DrawString(Format(sngValue, "0") & "MB", Me.Font, fBrush, x, intScaleLabelTop + Me.AutoScrollPosition.Y, sf)
@@ -135,6 +141,8 @@ Public Class uctlBarChart
                     Dim intPos As Integer = 0 + intScaleLineTop + 3 + Me.AutoScrollPosition.Y
                     Dim sf2 As New StringFormat
                     sf2.Trimming = StringTrimming.EllipsisCharacter
+                    ' A row keeps the divider an earlier paint gave it; only rows without one get one.
+                    Dim intRow As Integer = 0
                     For Each GridRow As DataItem In prpobjDataItems
                         ' Draw the row label
                         g.DrawString(GridRow.FolderName, Me.Font, fBrush, New RectangleF(intFolderNameLeft, intPos, intBarLeft - intFolderNameLeft, intBarHeight), sf2)
@@ -158,13 +166,16 @@ Public Class uctlBarChart
                             End If
                         End With
 
-                        Dim lblDivider As New Label
-                        With lblDivider
-                            .Top = intPos
-                            .Width = 1
-                            .BackColor = clrEndGradient
-                        End With
-                        Me.Controls.Add(lblDivider)
+                        If Me.Controls.Count <= intRow Then
+                            Dim lblDivider As New Label
+                            With lblDivider
+                                .Top = intPos
+                                .Width = 1
+                                .BackColor = clrEndGradient
+                            End With
+                            Me.Controls.Add(lblDivider)
+                        End If
+                        intRow += 1
 
                         ' Each row takes 15 px of bar plus 3 px of gap, 18 px in all.
                         intPos += intBarHeight + intBarVerticalMargin

@@ -62,7 +62,7 @@ Public Class frmAbout
         MI.DrawString("Space Checker", fFont18, fBrush, 5, 10)
         MI.DrawString("Build " & OurVersion, fFont06, fBrush, CSng(TP.X), CSng(TP.Y))
 
-        txt2Width = MI.MeasureString("""Creators Of Business""", fFont16)
+        txt2Width = MI.MeasureString("""Creators Of Business", fFont16)
         MI.DrawString("""Creators Of Business", fFont16, fBrush, CSng(Rect.Width - txt2Width.Width - 40), 3)
 
         txt5Height = MI.MeasureString("Software Solutions""", fFont16)
@@ -93,6 +93,11 @@ Public Class frmAbout
 
         SomeGraphics.DrawString("Vortex - Intranet in a Box - Visit our website for more information.", fFont10, fBrush, 5, txt2Width.Height * 7 + 10)
 
+        LinGra.Dispose()
+        White.Dispose()
+        SB.Dispose()
+        MI.Dispose()
+        SomeGraphics.Dispose()
     End Sub
 
 

@@ -48,7 +48,10 @@ Public Class frmAnnoy
         ' Right-aligned, 7 pixels in from the right and top edges.
         MI.DrawString("Register", fFont32, Brushes.SteelBlue, CSng(Rect.Width - txt5Height.Width - 7), CSng(7))
 
-
+        LinGra.Dispose()
+        White.Dispose()
+        SB.Dispose()
+        MI.Dispose()
     End Sub
     Private Sub btnYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnYes.Click
         Dim F As New frmRegister

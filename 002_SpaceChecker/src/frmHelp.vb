@@ -53,6 +53,10 @@ Public Class frmHelp
             ' 354 - 100 - 7 = 247.
             .DrawString("Help", fFont32, Brushes.SteelBlue, (OutRect.Width - size_main.Width - 7), 7)
         End With
+        br.Dispose()
+        p.Dispose()
+        p2.Dispose()
+        g.Dispose()
 
     End Sub
 

@@ -277,9 +277,15 @@ Public Class frmMain
         Dim driveSpaceGB As Double
 
         Try
+            GetDiskFreeSpaceEx(strDrive, dblAvailableSpace, dblTotalSpace, dblFreeSpace)
+            ' Used bytes, which calculatePercentage later uses as the denominator for folder
+            ' percentages. They are read before the check below, so that a scan on a drive listed
+            ' earlier takes that drive's used space and not the one last picked.
+            driveSize = dblTotalSpace - dblFreeSpace
+
             'See if the object is already there.
             Dim RowIndex As Drive.DriveRow
-            ' A drive that already has a row is not queried again, so each drive letter appears at
+            ' A drive that already has a row gets no second one, so each drive letter appears at
             ' most once.
             For Each RowIndex In dtDrive.Rows
                 If RowIndex.DriveLetter = strDrive Then
@@ -301,14 +307,8 @@ Public Class frmMain
             Dim FileSystemNameBuffer As New StringBuilder(MaxFileSystemNameLen)
             Dim lngCapFileSystemName As Integer = FileSystemNameBuffer.Capacity
 
-
-            GetDiskFreeSpaceEx(strDrive, dblAvailableSpace, dblTotalSpace, dblFreeSpace)
-
             freeSpaceGB = convertNumGB(dblFreeSpace)
             driveSpaceGB = convertNumGB(dblTotalSpace)
-            ' Used bytes, which calculatePercentage later uses as the denominator for folder
-            ' percentages.
-            driveSize = dblTotalSpace - dblFreeSpace
             ' This check must come before the divisions below. A zero total would produce NaN, and
             ' CInt would then throw.
             If dblTotalSpace = 0 Then
@@ -685,6 +685,10 @@ Public Class frmMain
         Dim fnt As Font
         fnt = New Font("Tahoma", 16, FontStyle.Regular)
         e.Graphics.DrawString(strView, fnt, vars.fBrush, 5, 3)
+        brush.Dispose()
+        pen1.Dispose()
+        pen2.Dispose()
+        fnt.Dispose()
 
     End Sub
 

@@ -74,6 +74,10 @@ Partial Public Class frmRegister
             fFont32, System.Drawing.Brushes.SteelBlue, _
             BoxRect.Width - lastsize.Width - 7, 7)
 
+        BoxBrush.Dispose()
+        foregc.Dispose()
+        foreColor.Dispose()
+        grfx.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

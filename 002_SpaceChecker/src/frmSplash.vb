@@ -61,7 +61,7 @@ Public Class frmSplash
 
         grfx.DrawString("Melvozo", fFont18, fBrush, 5, 10)
 
-        ourSize = grfx.MeasureString("""Creators Of Business""", fFont16)
+        ourSize = grfx.MeasureString("""Creators Of Business", fFont16)
         ' Right-aligned with a 40 pixel margin, e.g. width 538 and text 200 gives x 298. The
         ' second line uses 20, so the two lines are staggered.
         grfx.DrawString("""Creators Of Business", fFont16, fBrush, r.Width - ourSize.Width - 40, 3)
@@ -70,6 +70,10 @@ Public Class frmSplash
         ' Placed just below the first line, using its measured height plus 2.
         grfx.DrawString("Software Solutions""", fFont16, fBrush, r.Width - OurSize2.Width - 20, ourSize.Height + 2)
 
+        myBrush.Dispose()
+        p.Dispose()
+        p2.Dispose()
+        grfx.Dispose()
     End Sub
 
     Private Sub imgSplash_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgSplash.Click

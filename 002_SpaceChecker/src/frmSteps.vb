@@ -61,6 +61,10 @@ Public Class frmSteps
         grfx.DrawString("Space Checker", fFont18, fBrush, 5, 10)
         grfx.DrawString("Build " & OurVersion, fFont06, fBrush, p.X, p.Y)
 
+        myBrush.Dispose()
+        p2.Dispose()
+        p3.Dispose()
+        grfx.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -64,10 +64,10 @@ Public Class uctlPieChart
 
         ' At zero height the clip height is used, so the rectangle is not empty.
         If Me.Height = 0 Then
-            Dim rcArea As New RectangleF(Me.Top, Me.Top, Me.Width, e.ClipRectangle.Height)
+            Dim rcArea As New RectangleF(0, 0, Me.Width, e.ClipRectangle.Height)
             rcTemp = rcArea
         Else
-            Dim rcArea As New RectangleF(Me.Top, Me.Top, Me.Width, Me.Height)
+            Dim rcArea As New RectangleF(0, 0, Me.Width, Me.Height)
             rcTemp = rcArea
         End If
 
@@ -81,6 +81,10 @@ Public Class uctlPieChart
         Dim p2 As New Pen(Color.FromKnownColor(KnownColor.ControlDark))
         g.DrawRectangle(p, rcTemp.Top + 1, rcTemp.Top + 1, rcTemp.Width, rcTemp.Height)
         g.DrawRectangle(p2, rcTemp.Top, rcTemp.Top, rcTemp.Width - 1, rcTemp.Height - 1)
+        lgb.Dispose()
+        p.Dispose()
+        p2.Dispose()
+        g.Dispose()
 
         ' With no items, only a centred message is drawn over the background.
         If prpobjDataItems.Count = 0 Then
@@ -93,6 +97,7 @@ Public Class uctlPieChart
                 .Offset(-szText.Width / 2, -szText.Height / 2)
             End With
             e.Graphics.DrawString("No data to display.", fnt, fBrush, ptText.X, ptText.Y)
+            fnt.Dispose()
 
             Return
 
