@@ -34,10 +34,18 @@ namespace draleLin
     internal sealed partial class __dalvinexImageList_EventProvider
     {
         /// <summary>
-        /// Dispose's cleanup: unadvises every sink helper still listed and releases the
-        /// connection point.
+        /// The finalizer runs the cleanup for a provider that was never disposed.
         /// </summary>
-        private void Finalize()
+        ~__dalvinexImageList_EventProvider()
+        {
+            this.Cleanup();
+        }
+
+        /// <summary>
+        /// Dispose's and the finalizer's cleanup: unadvises every sink helper still listed and
+        /// releases the connection point.
+        /// </summary>
+        private void Cleanup()
         {
             lock (this)
             {
