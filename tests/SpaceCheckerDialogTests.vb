@@ -129,8 +129,7 @@ Public Class SpaceCheckerDialogTests
         Dim about As frmAbout = Showing(Of frmAbout)()
         Dim area As Rectangle = about.pnlInfo.RectangleToScreen(about.pnlInfo.ClientRectangle)
         ' Once the box has settled, what the form's Paint draws on pnlInfo is still on the screen.
-        Dim settled As Date = Now.AddSeconds(1)
-        WaitFor(Function() Now > settled)
+        Settle()
         Using screen As New Bitmap(area.Width, area.Height), g As Graphics = Graphics.FromImage(screen)
             g.CopyFromScreen(area.Location, Point.Empty, area.Size)
             Assert.True(Enumerable.Range(0, area.Width).Any(Function(x) screen.GetPixel(x, 12).ToArgb() <> Color.White.ToArgb()))
@@ -144,16 +143,10 @@ Public Class SpaceCheckerDialogTests
         chart.DataItems.Add("/data", 0.5, 100)
         ' A repaint of a narrow strip, which Mono asks for once the divider labels are added,
         ' returns; so does one of a control too narrow for a bar area.
-        Dim narrow As New Threading.Thread(Sub()
-                                               Using strip As New Bitmap(1, 10), g As Graphics = Graphics.FromImage(strip)
-                                                   Raise(chart, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 1, 10)))
-                                                   chart.Width = 160
-                                                   Raise(chart, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 1, 10)))
-                                                   chart.Width = 328
-                                               End Using
-                                           End Sub) With {.IsBackground = True}
-        narrow.Start()
-        Assert.True(narrow.Join(5000), "The paint of a narrow strip did not return.")
+        Assert.True(PaintReturns(chart, New Rectangle(0, 0, 1, 10)), "The paint of a narrow strip did not return.")
+        chart.Width = 160
+        Assert.True(PaintReturns(chart, New Rectangle(0, 0, 1, 10)), "The paint of a narrow control did not return.")
+        chart.Width = 328
         host.Controls.Add(chart)
         host.Show()
         Raise(chart, "OnClick", EventArgs.Empty)
@@ -182,14 +175,10 @@ Public Class SpaceCheckerDialogTests
             New uctlPieChart With {.Bounds = New Rectangle(200, 100, 200, 100)}}
         host.Controls.AddRange(views.ToArray())
         host.Show()
-        Dim settled As Date = Now.AddSeconds(1)
-        WaitFor(Function() Now > settled)
+        Settle()
         For Each view As uctlViewBase In views
-            Using screen As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(screen)
-                g.CopyFromScreen(view.PointToScreen(New Point(3, 3)), Point.Empty, New Size(1, 1))
-                Dim corner As Color = screen.GetPixel(0, 0)
-                Assert.True(Math.Abs(CInt(corner.R) - vars.clrBeginGradient.R) < 10 AndAlso Math.Abs(CInt(corner.B) - vars.clrBeginGradient.B) < 10, view.MenuName & ": " & corner.ToString())
-            End Using
+            Dim corner As Color = ScreenPixel(view, New Point(3, 3))
+            Assert.True(Math.Abs(CInt(corner.R) - vars.clrBeginGradient.R) < 10 AndAlso Math.Abs(CInt(corner.B) - vars.clrBeginGradient.B) < 10, view.MenuName & ": " & corner.ToString())
         Next
     End Sub
 

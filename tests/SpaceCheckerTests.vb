@@ -184,26 +184,18 @@ Public Class SpaceCheckerTests
         ScanRoot()
         form.mnuView.MenuItems(1).PerformClick()
         Dim bar As uctlBarChart = CType(Views()(1), uctlBarChart)
-        Dim settled As Date = Now.AddSeconds(1)
-        WaitFor(Function() Now > settled)
+        Settle()
         ' Once shown, the first row's bar (its left edge) is on the screen, over the background.
-        Using screen As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(screen)
-            g.CopyFromScreen(bar.PointToScreen(New Point(150, 30)), Point.Empty, New Size(1, 1))
-            Assert.Equal(Color.DarkSlateBlue.ToArgb(), screen.GetPixel(0, 0).ToArgb())
-        End Using
+        Assert.Equal(Color.DarkSlateBlue.ToArgb(), ScreenPixel(bar, New Point(150, 30)).ToArgb())
         bar.Refresh()
         bar.Refresh()
         Assert.Equal(bar.DataItems.Count, bar.Controls.Count)
-        ' At 171 px or less there is no bar area; the paint still returns.
+        ' At 171 px or less there is no bar area; the paint still returns. Hidden meanwhile, so
+        ' that the form's own thread does not paint it.
+        bar.Visible = False
         bar.Dock = DockStyle.None
         bar.Width = 160
-        Dim narrow As New Threading.Thread(Sub()
-                                               Using picture As New Bitmap(160, bar.Height), g As Graphics = Graphics.FromImage(picture)
-                                                   Raise(bar, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 160, bar.Height)))
-                                               End Using
-                                           End Sub) With {.IsBackground = True}
-        narrow.Start()
-        Assert.True(narrow.Join(5000), "The paint of a narrow bar chart did not return.")
+        Assert.True(PaintReturns(bar, New Rectangle(0, 0, 160, bar.Height)), "The paint of a narrow bar chart did not return.")
     End Sub
 
     ''' <summary>Clicks the toolbar button captioned caption.</summary>

@@ -75,6 +75,34 @@ Module Ui
         Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
     End Function
 
+    ''' <summary>Pumps the form messages for a second, so that what a window draws has settled.</summary>
+    Public Sub Settle()
+        Dim settled As Date = Now.AddSeconds(1)
+        WaitFor(Function() Now > settled)
+    End Sub
+
+    ''' <summary>The colour the screen shows at the point at of control.</summary>
+    Public Function ScreenPixel(ByVal control As Control, ByVal at As Point) As Color
+        Using screen As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(screen)
+            g.CopyFromScreen(control.PointToScreen(at), Point.Empty, New Size(1, 1))
+            Return screen.GetPixel(0, 0)
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Paints control over clip, which starts at 0, 0, onto a bitmap on a thread of its own; False
+    ''' if that paint has not returned after 5 s.
+    ''' </summary>
+    Public Function PaintReturns(ByVal control As Control, ByVal clip As Rectangle) As Boolean
+        Dim paint As New Threading.Thread(Sub()
+                                              Using picture As New Bitmap(clip.Width, clip.Height), g As Graphics = Graphics.FromImage(picture)
+                                                  Raise(control, "OnPaint", New PaintEventArgs(g, clip))
+                                              End Using
+                                          End Sub) With {.IsBackground = True}
+        paint.Start()
+        Return paint.Join(5000)
+    End Function
+
     ''' <summary>Makes a symbolic link name that leads to target.</summary>
     Public Sub Link(ByVal target As String, ByVal name As String)
         Process.Start("ln", "-s """ & target & """ """ & name & """").WaitForExit()
