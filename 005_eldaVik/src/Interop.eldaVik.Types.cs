@@ -86,10 +86,18 @@ namespace eldaVik
     internal sealed partial class __dalvinexCommandBar_EventProvider
     {
         /// <summary>
-        /// Dispose's cleanup: unadvises every sink helper still listed and releases the
-        /// connection point.
+        /// The finalizer runs the cleanup for a provider that was never disposed.
         /// </summary>
-        private void Finalize()
+        ~__dalvinexCommandBar_EventProvider()
+        {
+            this.Cleanup();
+        }
+
+        /// <summary>
+        /// Dispose's and the finalizer's cleanup: unadvises every sink helper still listed and
+        /// releases the connection point.
+        /// </summary>
+        private void Cleanup()
         {
             lock (this)
             {
@@ -111,10 +119,18 @@ namespace eldaVik
     internal sealed partial class __dalvinexCommandBarDock_EventProvider
     {
         /// <summary>
-        /// Dispose's cleanup: unadvises every sink helper still listed and releases the
-        /// connection point.
+        /// The finalizer runs the cleanup for a provider that was never disposed.
         /// </summary>
-        private void Finalize()
+        ~__dalvinexCommandBarDock_EventProvider()
+        {
+            this.Cleanup();
+        }
+
+        /// <summary>
+        /// Dispose's and the finalizer's cleanup: unadvises every sink helper still listed and
+        /// releases the connection point.
+        /// </summary>
+        private void Cleanup()
         {
             lock (this)
             {
