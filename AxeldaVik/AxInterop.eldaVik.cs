@@ -552,11 +552,11 @@ namespace AxeldaVik {
         }
 
         public virtual void RequestNewInstance(ref object ctl) {
-            AxeldaVik.__dalvinexCommandBar_RequestNewInstanceEvent e_cast = new AxeldaVik.__dalvinexCommandBar_RequestNewInstanceEvent(((object)(ctl)));
+            AxeldaVik.__dalvinexCommandBar_RequestNewInstanceEvent e_cast = new AxeldaVik.__dalvinexCommandBar_RequestNewInstanceEvent(ctl);
             this.parent.RaiseOnRequestNewInstance(this.parent, e_cast);
             // A handler may supply a new instance through e.ctl, and that object is handed back to
             // the control.
-            ctl = ((object)(e_cast.ctl));
+            ctl = e_cast.ctl;
         }
 
         public virtual void AfterShowMenu(ref eldaVik.cCommandBar bar) {

@@ -20,7 +20,7 @@ namespace draleLin
             Guid _CtlIID = new Guid("{396f7ace-a0dd-11d3-93ec-00c0dfe7442a}");
 
             this.m_ConnectionPointContainer.FindConnectionPoint(ref _CtlIID, out RetVal);
-            this.m_ConnectionPoint = (UCOMIConnectionPoint)RetVal;
+            this.m_ConnectionPoint = RetVal;
             m_aEventSinkHelpers = new ArrayList();
         }
 

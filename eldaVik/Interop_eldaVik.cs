@@ -34,10 +34,9 @@ namespace eldaVik
 		private void Init()
 		{
 			UCOMIConnectionPoint tempConnectionPoint = null;
-			Guid tempGUID = new Guid(new byte[] { 7, 0x9b, 0x27, 0x10, 0x29, 0xd9, 0x53, 0x47, 0xbc, 0x48, 0x89, 
-                0x54, 0x4f, 0x5e, 0xf1, 0x3a });
+			Guid tempGUID = new Guid("{10279B07-D929-4753-BC48-89544F5EF13A}");
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref tempGUID, out tempConnectionPoint);
-			this.m_ConnectionPoint = (UCOMIConnectionPoint) tempConnectionPoint;
+			this.m_ConnectionPoint = tempConnectionPoint;
 			this.m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
@@ -174,10 +173,9 @@ namespace eldaVik
 		private void Init()
 		{
 			UCOMIConnectionPoint tempConnectionPoint = null;
-			Guid tempGUID = new Guid(new byte[] { 0xf3, 0x35, 0x63, 0xfc, 0xd6, 0x96, 0xbc, 0x41, 0x9b, 0x5d, 0xd4, 0xb0, 
-                0x69, 0xf, 0x97, 0xb });
+			Guid tempGUID = new Guid("{FC6335F3-96D6-41BC-9B5D-D4B0690F970B}");
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref tempGUID, out tempConnectionPoint);
-			this.m_ConnectionPoint = (UCOMIConnectionPoint) tempConnectionPoint;
+			this.m_ConnectionPoint = tempConnectionPoint;
 			this.m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
