@@ -77,18 +77,18 @@ Public Class frmMain
 
         ' VB array bounds are inclusive, so both arrays hold Count + 1 slots and the last stays
         ' Nothing; the check below skips it. Keys and Values of one Hashtable enumerate in the
-        ' same order, so copy(i) is the hash whose group is copy2(i).
-        Dim copy(dicFiles.Keys.Count) As String
-        dicFiles.Keys.CopyTo(copy, 0)
-        Dim copy2(dicFiles.Keys.Count) As Collection
-        dicFiles.Values.CopyTo(copy2, 0)
+        ' same order, so hashes(i) is the hash whose group is groups(i).
+        Dim hashes(dicFiles.Keys.Count) As String
+        dicFiles.Keys.CopyTo(hashes, 0)
+        Dim groups(dicFiles.Keys.Count) As Collection
+        dicFiles.Values.CopyTo(groups, 0)
 
-        For i = copy.Length - 1 To 0 Step -1
-            If Not copy2(i) Is Nothing Then
-                Dim list As Collection = copy2(i)
+        For i = hashes.Length - 1 To 0 Step -1
+            If Not groups(i) Is Nothing Then
+                Dim list As Collection = groups(i)
                 ' Collection is 1-based, so list(1) is the first path in the group and serves as
                 ' its display name.
-                Me.lstResults.Items.Add(New DuplicateItem(copy(i), CStr(list(1)), list))
+                Me.lstResults.Items.Add(New DuplicateItem(hashes(i), CStr(list(1)), list))
             End If
         Next
 
@@ -128,7 +128,7 @@ Public Class frmMain
     ''' empty arrays and are passed over.
     ''' </summary>
     Public Sub recurseDirectories(ByVal searchDirectory As String)
-        Dim i As String
+        Dim subDirectory As String
 
         ' For Each reads the array once when the loop starts, so the recursive call reassigning
         ' this shared field does not disturb the loop above it.
@@ -140,29 +140,29 @@ Public Class frmMain
         End Try
 
         'Recursive call for each subdirectory.
-        For Each i In directories
+        For Each subDirectory In directories
             ' A folder that links elsewhere (a reparse point; under Linux a symbolic link, which
             ' may lead back up the tree) is passed over: its files would show as their own copies.
-            If (File.GetAttributes(i) And FileAttributes.ReparsePoint) <> 0 Then Continue For
-            Me.Invoke(New MethodInvoker(Sub() Me.staProgress.Text = "Scanning: " & i & "..."))
+            If (File.GetAttributes(subDirectory) And FileAttributes.ReparsePoint) <> 0 Then Continue For
+            Me.Invoke(New MethodInvoker(Sub() Me.staProgress.Text = "Scanning: " & subDirectory & "..."))
 
             ' Reset first so a failed GetFiles leaves an empty list instead of the previous
             ' directory's files being hashed again.
             files = New String() {}
             Try
-                files = System.IO.Directory.GetFiles(i, fileMask)
+                files = System.IO.Directory.GetFiles(subDirectory, fileMask)
             Catch err As UnauthorizedAccessException
             Catch err2 As DirectoryNotFoundException
             End Try
 
-            Dim j As String
-            For Each j In files
-                If Not IsFileLocked(j) Then
-                    createHash(j)
+            Dim strFileName As String
+            For Each strFileName In files
+                If Not IsFileLocked(strFileName) Then
+                    createHash(strFileName)
                 End If
             Next
 
-            recurseDirectories(i) '*****recursion here*****
+            recurseDirectories(subDirectory) '*****recursion here*****
 
         Next
 
@@ -252,8 +252,6 @@ Public Class frmMain
 
         'Measure the text size
         Dim titleSize, textNum As SizeF
-        titleSize = New SizeF
-        textNum = New SizeF
         titleSize = g.MeasureString("Duplicate File Finder", fFont18)
         textNum = g.MeasureString("5", fFont5)
 
@@ -277,7 +275,7 @@ Public Class frmMain
         g.DrawString("5", vars.fFont5, System.Drawing.Brushes.White, titleSize.Width - 5, text5Position.Y)
 
         'Same thing for the build number
-        textNum = g.MeasureString("Build " & vars.OurVersion, fFont06)
+        textNum = g.MeasureString("Build " & vars.OurVersion, fFont07)
         ' Centres the build text under the middle of the title: a 200-wide title and 60-wide text
         ' give x = 100 - 30 = 70.
         Dim buildPosition As New Point(titleSize.Width / 2, titleSize.Height + 10)
@@ -285,7 +283,7 @@ Public Class frmMain
 
         'Draw the title and the build number...
         g.DrawString("Duplicate File Finder", fFont18, fBrush, 5, 10)
-        g.DrawString("Build " & vars.OurVersion, fFont06, vars.fBrush, buildPosition.X, buildPosition.Y)
+        g.DrawString("Build " & vars.OurVersion, fFont07, vars.fBrush, buildPosition.X, buildPosition.Y)
 
         textNum = g.MeasureString("Melvozo", fFont18)
         g.DrawString("Melvozo", fFont18, fBrush, Me.pnlTop.Width - textNum.Width - 5, Me.pnlTop.Height / 2)
@@ -304,7 +302,6 @@ Public Class frmMain
             ' no longer "(Browse...)", so the dialog does not reopen.
             If Not BrowseLocation.SelectedPath = "" Then
                 vars.SearchDir = BrowseLocation.SelectedPath
-                Dim dir As New DirectoryInfo(vars.SearchDir)
                 cboLocation.Text = vars.SearchDir
                 Me.cboLocation.Items.Add(Me.cboLocation.Text)
                 Me.cboLocation.SelectedIndex = Me.cboLocation.Items.Count - 1
