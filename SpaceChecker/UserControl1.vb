@@ -47,7 +47,7 @@ Partial Public Class UserControl1
     ''' The data item collection.
     ''' </summary>
     Private WithEvents prpobjDataItems As New DataItemCollection
-    Private i As Int32 = 10
+    Private intDemoSize As Int32 = 10
 
 #End Region
 
@@ -135,7 +135,7 @@ Partial Public Class UserControl1
         Loop
 
         Dim intY As Int32 = intScaleLineTop + intBarVerticalMargin
-        ' A row keeps the button an earlier paint gave it; only rows without one get one.
+        ' A row keeps the divider an earlier paint gave it; only rows without one get one.
         Dim intRow As Int32 = 0
 
         For Each itmCurrent As DataItem In prpobjDataItems
@@ -154,16 +154,16 @@ Partial Public Class UserControl1
                 .DrawString(Format(itmCurrent.Percentage, "0.00%"), Me.Font, Brushes.Black, intPercentageLeft, CInt(intY + 1))
             End With
 
-            ' Add button
+            ' Add divider
             If Me.Controls.Count <= intRow Then
-                Dim btnNew As New Label
-                With btnNew
+                Dim lblDivider As New Label
+                With lblDivider
                     .Top = intY
                     .Width = 1
                     .BackColor = clrBackground
                 End With
 
-                Me.Controls.Add(btnNew)
+                Me.Controls.Add(lblDivider)
             End If
             intRow += 1
 
@@ -182,8 +182,8 @@ Partial Public Class UserControl1
     End Sub
 
     Private Sub UserControl1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
-        prpobjDataItems.Add("C:\Test " & CStr(i), 0.34, i)
-        i += CInt(Rnd() * 15)
+        prpobjDataItems.Add("C:\Test " & CStr(intDemoSize), 0.34, intDemoSize)
+        intDemoSize += CInt(Rnd() * 15)
     End Sub
 #End Region
 End Class

@@ -61,7 +61,6 @@ Public Class uctlBarChart
             MyBase.OnPaint(e)
             ' Draw control border, on the paint's own Graphics: it covers only the area this paint
             ' redraws, so rows drawn before, outside that area, stay on the screen.
-            Dim gr As Graphics = e.Graphics
             Dim r As RectangleF
             If Me.Height = 0 Then
                 r = New RectangleF(0, 0, Me.Width, e.ClipRectangle.Height)
@@ -70,12 +69,12 @@ Public Class uctlBarChart
             End If
             e.Graphics.TextRenderingHint = TextRenderingHint.AntiAlias
             Dim br As New LinearGradientBrush(r, clrBeginGradient, clrEndGradient, LinearGradientMode.Vertical)
-            gr.FillRectangle(br, r)
+            e.Graphics.FillRectangle(br, r)
             Dim p As Pen
             Dim p2 As New Pen(Color.White)
             p = New Pen(Color.FromKnownColor(KnownColor.ControlDark))
-            gr.DrawRectangle(p2, r.Top + 1, r.Top + 1, r.Width, r.Height)
-            gr.DrawRectangle(p, r.Top, r.Top, r.Width - 1, r.Height - 1)
+            e.Graphics.DrawRectangle(p2, r.Top + 1, r.Top + 1, r.Width, r.Height)
+            e.Graphics.DrawRectangle(p, r.Top, r.Top, r.Width - 1, r.Height - 1)
             br.Dispose()
             p.Dispose()
             p2.Dispose()
@@ -114,7 +113,7 @@ Public Class uctlBarChart
                     Dim x As Integer = intBarLeft
                     Do While x < intAreaRight
                         ' This converts the pixel offset back to MB for the label at this line.
-                        Dim sngValue As Integer = (x - intBarLeft) / dblPixelsPerUnit
+                        Dim intSize As Integer = (x - intBarLeft) / dblPixelsPerUnit
 
                         ' Draw the label.
                         Dim sf As New StringFormat
@@ -124,10 +123,10 @@ Public Class uctlBarChart
                         ' reads "1.50GB".
                         If dataMax > 1024 Then
                             ' Display in GigaBytes
-                            g.DrawString(Format(sngValue / 1024, "0.00") & "GB", Me.Font, fBrush, x, intScaleLabelTop + Me.AutoScrollPosition.Y, sf)
+                            g.DrawString(Format(intSize / 1024, "0.00") & "GB", Me.Font, fBrush, x, intScaleLabelTop + Me.AutoScrollPosition.Y, sf)
                         Else
                             ' Display in MBytes
-                            g.DrawString(Format(sngValue, "0") & "MB", Me.Font, fBrush, x, intScaleLabelTop + Me.AutoScrollPosition.Y, sf)
+                            g.DrawString(Format(intSize, "0") & "MB", Me.Font, fBrush, x, intScaleLabelTop + Me.AutoScrollPosition.Y, sf)
                         End If
                         ' Draw the scale line.
                         g.DrawLine(Pens.PowderBlue, x, intScaleLineTop + Me.AutoScrollPosition.Y, x, e.ClipRectangle.Height - 2)
@@ -143,17 +142,17 @@ Public Class uctlBarChart
                     sf2.Trimming = StringTrimming.EllipsisCharacter
                     ' A row keeps the divider an earlier paint gave it; only rows without one get one.
                     Dim intRow As Integer = 0
-                    For Each GridRow As DataItem In prpobjDataItems
+                    For Each objItem As DataItem In prpobjDataItems
                         ' Draw the row label
-                        g.DrawString(GridRow.FolderName, Me.Font, fBrush, New RectangleF(intFolderNameLeft, intPos, intBarLeft - intFolderNameLeft, intBarHeight), sf2)
+                        g.DrawString(objItem.FolderName, Me.Font, fBrush, New RectangleF(intFolderNameLeft, intPos, intBarLeft - intFolderNameLeft, intBarHeight), sf2)
                         ' Draw the Bar
-                        Dim intBarWidth As Integer = (GridRow.Size * dblPixelsPerUnit)
+                        Dim intBarWidth As Integer = (objItem.Size * dblPixelsPerUnit)
 
                         With g
                             .FillRectangle(Brushes.LightSkyBlue, intBarLeft, intPos, intBarWidth, intBarHeight)
                             .DrawRectangle(Pens.DarkSlateBlue, intBarLeft, intPos, intBarWidth, intBarHeight)
                             ' Draw the percentage
-                            Dim strPercentage As String = Format(GridRow.Percentage, "0.00%")
+                            Dim strPercentage As String = Format(objItem.Percentage, "0.00%")
                             Dim text_size As SizeF = .MeasureString(strPercentage, Me.Font)
                             ' This compares the text width against the bar so the label never
                             ' overlaps the bar edge.

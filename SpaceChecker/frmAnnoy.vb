@@ -12,52 +12,48 @@ Public Class frmAnnoy
     ''' Same banner as the About form, with "Register" in place of the build line.
     ''' </summary>
     Private Sub pnlTop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlTop.Paint
-        Dim MI As Graphics = Me.pnlTop.CreateGraphics
+        Dim grfx As Graphics = Me.pnlTop.CreateGraphics
 
-        Dim TotalRect As New RectangleF(Me.pnlTop.Top, Me.pnlTop.Top, Me.pnlTop.Width, Me.pnlTop.Height)
+        Dim Rect As New RectangleF(Me.pnlTop.Top, Me.pnlTop.Top, Me.pnlTop.Width, Me.pnlTop.Height)
 
-        Dim Rect As RectangleF = TotalRect
-
-        MI.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
+        grfx.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
 
         Dim LinGra As New Drawing2D.LinearGradientBrush(Rect, clrBeginGradient, clrEndGradient, Drawing2D.LinearGradientMode.Vertical)
-        MI.FillRectangle(LinGra, Rect)
+        grfx.FillRectangle(LinGra, Rect)
 
-        Dim txt2Width As New SizeF
-        Dim txt5Height As New SizeF
+        Dim ourSize As SizeF
+        Dim ourSize2 As SizeF
 
-        txt2Width = MI.MeasureString("Space Checker", fFont18)
-        txt5Height = MI.MeasureString("5", fFont5)
+        ourSize = grfx.MeasureString("Space Checker", fFont18)
+        ourSize2 = grfx.MeasureString("5", fFont5)
 
-        Dim White As New Pen(Color.White)
-        Dim SB As New Pen(Color.FromKnownColor(KnownColor.ControlDark))
-        MI.DrawRectangle(White, Rect.Top + 1, Rect.Top + 1, Rect.Width, Rect.Height)
-        MI.DrawRectangle(SB, Rect.Top, Rect.Top, Rect.Width - 1, Rect.Height - 1)
+        Dim whitePen As New Pen(Color.White)
+        Dim darkPen As New Pen(Color.FromKnownColor(KnownColor.ControlDark))
+        grfx.DrawRectangle(whitePen, Rect.Top + 1, Rect.Top + 1, Rect.Width, Rect.Height)
+        grfx.DrawRectangle(darkPen, Rect.Top, Rect.Top, Rect.Width - 1, Rect.Height - 1)
 
-        Dim Te As New Point(CInt(txt2Width.Width / 2), CInt(txt2Width.Height))
+        Dim p As New Point(CInt(ourSize.Width / 2), CInt(ourSize.Height))
 
-        Dim TP As Point = Te
+        p.Offset(CInt(-ourSize2.Width / 2), CInt(-ourSize2.Height / 2))
 
-        TP.Offset(CInt(-txt5Height.Width / 2), CInt(-txt5Height.Height / 2))
+        grfx.DrawString("5", fFont5, Brushes.White, CSng(ourSize.Width - 5), CSng(p.Y))
 
-        MI.DrawString("5", fFont5, Brushes.White, CSng(txt2Width.Width - 5), CSng(TP.Y))
+        ourSize2 = grfx.MeasureString("Register", fFont28)
 
-        txt5Height = MI.MeasureString("Register", fFont32)
-
-        MI.DrawString("Space Checker", fFont18, fBrush, 5, 10)
+        grfx.DrawString("Space Checker", fFont18, fBrush, 5, 10)
         ' Right-aligned, 7 pixels in from the right and top edges.
-        MI.DrawString("Register", fFont32, Brushes.SteelBlue, CSng(Rect.Width - txt5Height.Width - 7), CSng(7))
+        grfx.DrawString("Register", fFont28, Brushes.SteelBlue, CSng(Rect.Width - ourSize2.Width - 7), CSng(7))
 
         LinGra.Dispose()
-        White.Dispose()
-        SB.Dispose()
-        MI.Dispose()
+        whitePen.Dispose()
+        darkPen.Dispose()
+        grfx.Dispose()
     End Sub
     Private Sub btnYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnYes.Click
-        Dim F As New frmRegister
+        Dim dlgRegister As New frmRegister
 
         ' Blocks until the registration form closes; the prompt then closes whatever its result.
-        F.ShowDialog()
+        dlgRegister.ShowDialog()
 
         Me.Close()
 

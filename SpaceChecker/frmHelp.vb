@@ -16,12 +16,11 @@ Public Class frmHelp
     Private Sub frmHelp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint, pnlTop.Paint
         Dim g As System.Drawing.Graphics
         Dim br As LinearGradientBrush
-        Dim size_cents As SizeF
+        Dim size_title As SizeF
         Dim size_main As SizeF
         Dim p As Pen
         Dim p2 As Pen
-        Dim Center As Point
-        Dim Location As Point
+        Dim position As Point
         Dim OutRect As New System.Drawing.RectangleF
 
         g = pnlTop.CreateGraphics
@@ -32,9 +31,7 @@ Public Class frmHelp
             .TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
             br = New LinearGradientBrush(OutRect, clrBeginGradient, clrEndGradient, LinearGradientMode.Vertical)
             .FillRectangle(br, OutRect)
-            size_cents = Nothing
-            size_main = Nothing
-            size_cents = .MeasureString("Space Checker", fFont18)
+            size_title = .MeasureString("Space Checker", fFont18)
             size_main = .MeasureString("5", fFont5)
             p2 = New Pen(Color.White)
             p = New Pen(Color.FromKnownColor(KnownColor.ControlDark))
@@ -42,16 +39,15 @@ Public Class frmHelp
             ' DrawRectangle covers one extra pixel each way, so the -1 keeps the dark border
             ' inside the panel.
             .DrawRectangle(p, OutRect.Top, OutRect.Top, OutRect.Width - 1, OutRect.Height - 1)
-            Center = New System.Drawing.Point(CInt(size_cents.Width / 2), CInt((size_cents.Height)))
-            Location = Center
-            ' Only Location.Y is used below.
-            Location.Offset(CInt(-size_main.Width / 2), CInt(-size_main.Height / 2))
-            .DrawString("5", fFont5, Brushes.White, (size_cents.Width - 5), Location.Y)
-            size_main = .MeasureString("Help", fFont32)
+            position = New System.Drawing.Point(CInt(size_title.Width / 2), CInt((size_title.Height)))
+            ' Only position.Y is used below.
+            position.Offset(CInt(-size_main.Width / 2), CInt(-size_main.Height / 2))
+            .DrawString("5", fFont5, Brushes.White, (size_title.Width - 5), position.Y)
+            size_main = .MeasureString("Help", fFont28)
             .DrawString("Space Checker", fFont18, fBrush, 5, 10)
             ' This right-aligns "Help" 7 pixels from the edge; a 100-wide measurement gives x =
             ' 354 - 100 - 7 = 247.
-            .DrawString("Help", fFont32, Brushes.SteelBlue, (OutRect.Width - size_main.Width - 7), 7)
+            .DrawString("Help", fFont28, Brushes.SteelBlue, (OutRect.Width - size_main.Width - 7), 7)
         End With
         br.Dispose()
         p.Dispose()

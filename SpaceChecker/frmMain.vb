@@ -152,9 +152,7 @@ Public Class frmMain
     ''' a driveSize of zero yields Infinity or NaN instead of an exception.
     ''' </summary>
     Private Function calculatePercentage(ByVal fileSize As Long) As Double
-        Dim percentage As Double
-        percentage = (fileSize / driveSize) * 100
-        Return percentage
+        Return (fileSize / driveSize) * 100
     End Function
 
 #Region "Form Events"
@@ -199,9 +197,9 @@ Public Class frmMain
 
         'Add the fixed drives and the CD-ROM drives to the tree view and the path list.
         Dim aDrive As String
-        Dim dtDrives() As String
-        dtDrives = System.IO.Directory.GetLogicalDrives   'drive array contains all the logical drives
-        For Each aDrive In dtDrives
+        Dim logicalDrives() As String
+        logicalDrives = System.IO.Directory.GetLogicalDrives   'drive array contains all the logical drives
+        For Each aDrive In logicalDrives
             If GetDriveType(aDrive) = 3 Then        'fixed drive
                 loadTreeView(aDrive, 1)             'load the treeview
                 cboPath.Items.Add(aDrive)           'add the drive to the path list
@@ -213,12 +211,12 @@ Public Class frmMain
 
         'Show the registration form...
         If Not vars.registered Then
-            Dim form1 As New frmAnnoy
-            form1.ShowDialog()
+            Dim dlgAnnoy As New frmAnnoy
+            dlgAnnoy.ShowDialog()
         End If
 
-        Dim form As New frmSplash
-        form.ShowDialog()
+        Dim dlgSplash As New frmSplash
+        dlgSplash.ShowDialog()
 
         ' The reminder timer starts only after the startup dialogs close, so it cannot fire during
         ' them. Its interval of 300000 ms is five minutes.
@@ -270,25 +268,25 @@ Public Class frmMain
         Dim SerialNumber As Integer
         Dim MaximumComponentLength As Integer
         Dim FileSystemFlags As Integer
-        Dim dblFreeSpace As Long
-        Dim dblAvailableSpace As Long
-        Dim dblTotalSpace As Long
+        Dim lngFreeSpace As Long
+        Dim lngAvailableSpace As Long
+        Dim lngTotalSpace As Long
         Dim freeSpaceGB As Double
         Dim driveSpaceGB As Double
 
         Try
-            GetDiskFreeSpaceEx(strDrive, dblAvailableSpace, dblTotalSpace, dblFreeSpace)
+            GetDiskFreeSpaceEx(strDrive, lngAvailableSpace, lngTotalSpace, lngFreeSpace)
             ' Used bytes, which calculatePercentage later uses as the denominator for folder
             ' percentages. They are read before the check below, so that a scan on a drive listed
             ' earlier takes that drive's used space and not the one last picked.
-            driveSize = dblTotalSpace - dblFreeSpace
+            driveSize = lngTotalSpace - lngFreeSpace
 
             'See if the object is already there.
-            Dim RowIndex As Drive.DriveRow
+            Dim driveRow As Drive.DriveRow
             ' A drive that already has a row gets no second one, so each drive letter appears at
             ' most once.
-            For Each RowIndex In dtDrive.Rows
-                If RowIndex.DriveLetter = strDrive Then
+            For Each driveRow In dtDrive.Rows
+                If driveRow.DriveLetter = strDrive Then
                     Exit Sub
                 End If
             Next
@@ -307,19 +305,19 @@ Public Class frmMain
             Dim FileSystemNameBuffer As New StringBuilder(MaxFileSystemNameLen)
             Dim lngCapFileSystemName As Integer = FileSystemNameBuffer.Capacity
 
-            freeSpaceGB = convertNumGB(dblFreeSpace)
-            driveSpaceGB = convertNumGB(dblTotalSpace)
+            freeSpaceGB = convertNumGB(lngFreeSpace)
+            driveSpaceGB = convertNumGB(lngTotalSpace)
             ' This check must come before the divisions below. A zero total would produce NaN, and
             ' CInt would then throw.
-            If dblTotalSpace = 0 Then
+            If lngTotalSpace = 0 Then
                 Throw New NoMediaInDriveException()
             End If
             Dim percentFree As Integer
             ' Example: 100 GB total with 25 GB free gives 25 free and 75 used. CInt rounds to the
             ' nearest whole number.
-            percentFree = CInt((dblFreeSpace / dblTotalSpace) * 100)
+            percentFree = CInt((lngFreeSpace / lngTotalSpace) * 100)
             Dim percentUsed As Integer
-            percentUsed = CInt((driveSize / dblTotalSpace) * 100)
+            percentUsed = CInt((driveSize / lngTotalSpace) * 100)
 
 
             GetVolumeInformation(strDrive, VolNameBuf, _
@@ -451,16 +449,13 @@ Public Class frmMain
 #Region "Convert Functions..."
 
     Private Function convertNumMB(ByVal number As Long) As Double
-        Dim mbNumber As Double = number / 1048576
-        Return mbNumber
+        Return number / 1048576
     End Function
     Private Function convertNumGB(ByVal number As Long) As Double
-        Dim gbNumber As Double = number / 1073741824
-        Return gbNumber
+        Return number / 1073741824
     End Function
     Private Function convertNumKB(ByVal number As Long) As Double
-        Dim kbNumber As Double = number / 1024
-        Return kbNumber
+        Return number / 1024
     End Function
     Private Function convertNum(ByVal number As Long) As String
         'Returns a string to show how large the drive is...
@@ -505,8 +500,8 @@ Public Class frmMain
 
         Me.Visible = False
 
-        Dim frmSplash As New frmSplash
-        frmSplash.ShowDialog()
+        Dim dlgSplash As New frmSplash
+        dlgSplash.ShowDialog()
     End Sub
 
 #Region "Expanding Treeview Code"
@@ -632,7 +627,7 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdBar_ButtonClick(ByVal sender As Object, ByVal e As AxeldaVik.__dalvinexCommandBar_ButtonClickEvent) Handles cmdBar.ButtonClick
-        Select Case CType(e.btn, eldaVik._cButton).Key
+        Select Case e.btn.Key
             Case "btn1"
                 directory = cboPath.Text
                 ' Start the scanning
@@ -665,7 +660,7 @@ Public Class frmMain
 
 
         Dim rect As New Rectangle(0, 0, pnlViewG.Width, pnlViewG.Height)
-        Dim brush As New Drawing2D.LinearGradientBrush(rect, vars.clrBeginGradient, vars.clrEndGradient, CType(Drawing2D.LinearGradientMode.Vertical, Drawing2D.LinearGradientMode))
+        Dim brush As New Drawing2D.LinearGradientBrush(rect, vars.clrBeginGradient, vars.clrEndGradient, Drawing2D.LinearGradientMode.Vertical)
         ' The gradient is filled first, and the border lines are drawn over it.
         e.Graphics.FillRectangle(brush, rect)
 
@@ -753,11 +748,11 @@ Public Class frmMain
                             If Not CStr(dr.Item("DirLocation")).StartsWith("Total") Then
                                 ' PercentUsed is stored as text such as "12.5%", so the part
                                 ' before the % sign is parsed back into a number.
-                                CType(myControl, uctlPieChart).DataItems.Add(CStr(dr.Item("DirLocation")), CDbl(CStr(dr.Item("PercentUsed")).Split(CChar("%"))(0)), CLng(dr.Item("bytes")))
+                                CType(myControl, uctlPieChart).DataItems.Add(CStr(dr.Item("DirLocation")), CDbl(CStr(dr.Item("PercentUsed")).Split("%"c)(0)), CLng(dr.Item("bytes")))
                             End If
                         Else
                             otherBytes += CLng(dr.Item("bytes"))
-                            percentUsed += CDbl(CStr(dr.Item("PercentUsed")).Split(CChar("%"))(0))
+                            percentUsed += CDbl(CStr(dr.Item("PercentUsed")).Split("%"c)(0))
                         End If
                     Next
                     If otherBytes > 0 Then

@@ -17,13 +17,12 @@ Partial Public Class frmRegister
         Dim grfx As Graphics
         Dim BoxRect As RectangleF
         Dim BoxBrush As Drawing2D.LinearGradientBrush
-        Dim foregc As Pen
+        Dim whitePen As Pen
         Dim lastsize As SizeF
         Dim lastsize2 As SizeF
         Dim footPoint As Point
 
         grfx = pnlTop.CreateGraphics
-        footPoint = New Point
 
         ' sets smooth rendering of font
         grfx.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
@@ -32,19 +31,17 @@ Partial Public Class frmRegister
             Drawing2D.LinearGradientMode.Vertical)
         ' fill panel with gradient box
         grfx.FillRectangle(BoxBrush, BoxRect)
-        lastsize = New SizeF
-        lastsize2 = New SizeF
         lastsize = grfx.MeasureString("Space Checker", fFont18)
         lastsize2 = grfx.MeasureString("5", fFont5)
 
-        foregc = New Pen(Color.White)
-        Dim foreColor As New Pen(Color.FromKnownColor(KnownColor.ControlDark))
+        whitePen = New Pen(Color.White)
+        Dim darkPen As New Pen(Color.FromKnownColor(KnownColor.ControlDark))
 
         '''''''''''''''''''''
         '   Draw the Border
         '''''''''''''''''''''
-        grfx.DrawRectangle(foregc, BoxRect.Top + 1, BoxRect.Top + 1, BoxRect.Width, BoxRect.Height)
-        grfx.DrawRectangle(foreColor, BoxRect.Top, BoxRect.Top, _
+        grfx.DrawRectangle(whitePen, BoxRect.Top + 1, BoxRect.Top + 1, BoxRect.Width, BoxRect.Height)
+        grfx.DrawRectangle(darkPen, BoxRect.Top, BoxRect.Top, _
            BoxRect.Width - 1, BoxRect.Height - 1)
 
         '''''''''''''''''''''
@@ -63,7 +60,7 @@ Partial Public Class frmRegister
         ''''''''''''''''''''''
         '   Draw the Space Checker
         ''''''''''''''''''''''
-        lastsize = grfx.MeasureString("Register", fFont32)
+        lastsize = grfx.MeasureString("Register", fFont28)
         grfx.DrawString("Space Checker", _
             fFont18, fBrush, _
             5, 10)
@@ -71,12 +68,12 @@ Partial Public Class frmRegister
         '   Draw the Register
         ''''''''''''''''''''''
         grfx.DrawString("Register", _
-            fFont32, System.Drawing.Brushes.SteelBlue, _
+            fFont28, System.Drawing.Brushes.SteelBlue, _
             BoxRect.Width - lastsize.Width - 7, 7)
 
         BoxBrush.Dispose()
-        foregc.Dispose()
-        foreColor.Dispose()
+        whitePen.Dispose()
+        darkPen.Dispose()
         grfx.Dispose()
     End Sub
 

@@ -45,9 +45,6 @@ Public Class frmSplash
         myBrush = New LinearGradientBrush(r, clrBeginGradient, clrEndGradient, LinearGradientMode.Vertical)
         grfx.FillRectangle(myBrush, r)
 
-        ourSize = New SizeF
-        OurSize2 = New SizeF
-
         ourSize = grfx.MeasureString("Melvozo", fFont18)
         OurSize2 = grfx.MeasureString("5", fFont5)
 

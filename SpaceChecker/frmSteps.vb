@@ -47,7 +47,7 @@ Public Class frmSteps
         ' The "5" sits just past the title's measured width, 5 pixels back. Its top is half its
         ' own height above the title's bottom edge.
         grfx.DrawString("5", fFont5, Brushes.White, ourSize.Width - 5, p.Y)
-        OurSize2 = grfx.MeasureString("Build " & OurVersion, fFont06)
+        OurSize2 = grfx.MeasureString("Build " & OurVersion, fFont07)
 
         ' Centres the build text under the middle of the title, 10 pixels below it. E.g. title
         ' 200x30 and text 80x12 give (60, 34).
@@ -59,7 +59,7 @@ Public Class frmSteps
         End With
 
         grfx.DrawString("Space Checker", fFont18, fBrush, 5, 10)
-        grfx.DrawString("Build " & OurVersion, fFont06, fBrush, p.X, p.Y)
+        grfx.DrawString("Build " & OurVersion, fFont07, fBrush, p.X, p.Y)
 
         myBrush.Dispose()
         p2.Dispose()

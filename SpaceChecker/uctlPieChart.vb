@@ -60,27 +60,25 @@ Public Class uctlPieChart
 
         Dim g As Graphics = Me.CreateGraphics()
 
-        Dim rcTemp As RectangleF
+        Dim rcArea As RectangleF
 
         ' At zero height the clip height is used, so the rectangle is not empty.
         If Me.Height = 0 Then
-            Dim rcArea As New RectangleF(0, 0, Me.Width, e.ClipRectangle.Height)
-            rcTemp = rcArea
+            rcArea = New RectangleF(0, 0, Me.Width, e.ClipRectangle.Height)
         Else
-            Dim rcArea As New RectangleF(0, 0, Me.Width, Me.Height)
-            rcTemp = rcArea
+            rcArea = New RectangleF(0, 0, Me.Width, Me.Height)
         End If
 
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
-        Dim lgb As New System.Drawing.Drawing2D.LinearGradientBrush(rcTemp, clrBeginGradient, clrEndGradient, Drawing2D.LinearGradientMode.Vertical)
-        g.FillRectangle(lgb, rcTemp)
+        Dim lgb As New System.Drawing.Drawing2D.LinearGradientBrush(rcArea, clrBeginGradient, clrEndGradient, Drawing2D.LinearGradientMode.Vertical)
+        g.FillRectangle(lgb, rcArea)
 
         Dim p As New Pen(Color.White)
         Dim p2 As New Pen(Color.FromKnownColor(KnownColor.ControlDark))
-        g.DrawRectangle(p, rcTemp.Top + 1, rcTemp.Top + 1, rcTemp.Width, rcTemp.Height)
-        g.DrawRectangle(p2, rcTemp.Top, rcTemp.Top, rcTemp.Width - 1, rcTemp.Height - 1)
+        g.DrawRectangle(p, rcArea.Top + 1, rcArea.Top + 1, rcArea.Width, rcArea.Height)
+        g.DrawRectangle(p2, rcArea.Top, rcArea.Top, rcArea.Width - 1, rcArea.Height - 1)
         lgb.Dispose()
         p.Dispose()
         p2.Dispose()

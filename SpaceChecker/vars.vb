@@ -25,7 +25,7 @@ Module vars
     Public clrBeginGradient As Color = Color.FromArgb(209, 227, 251)
     Public clrEndGradient As Color = Color.FromArgb(129, 169, 226)
 
-    Public fBrush As Brush = New Pen(Color.FromArgb(50, 74, 102)).Brush
+    Public fBrush As Brush = New SolidBrush(Color.FromArgb(50, 74, 102))
 #End Region
 
 #Region " Fonts "
@@ -34,8 +34,8 @@ Module vars
     Public fFont18 As New Font("Tahoma", 18, FontStyle.Bold)
     Public fFont16 As New Font("Tahoma", 16, FontStyle.Regular)
     Public fFont10 As New Font("Tahoma", 10, FontStyle.Regular)
-    Public fFont06 As New Font("Tahoma", 7, FontStyle.Regular)
-    Public fFont32 As New Font("Tahoma", 28, FontStyle.Bold)
+    Public fFont07 As New Font("Tahoma", 7, FontStyle.Regular)
+    Public fFont28 As New Font("Tahoma", 28, FontStyle.Bold)
 
 #End Region
 
